@@ -1,0 +1,54 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rtfboxContent As System.Windows.Forms.RichTextBox
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents tslblStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tcFileTabs As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents tslblPlaceholder As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents tsToolsMain3 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbtnAddPicture As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnAddAudio As System.Windows.Forms.ToolStripButton
+    Friend WithEvents imglstSelector As System.Windows.Forms.ImageList
+    Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents lblCategory As System.Windows.Forms.Label
+    Friend WithEvents cmbShowFirstItem As System.Windows.Forms.ComboBox
+    Friend WithEvents lblShowFirstItem As System.Windows.Forms.Label
+    Friend WithEvents lblTags As System.Windows.Forms.Label
+    Friend WithEvents cmbCategories As System.Windows.Forms.ComboBox
+    Friend WithEvents txtboxTitle As System.Windows.Forms.TextBox
+    Friend WithEvents tsProgBar As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents btnCategoriesEdit As System.Windows.Forms.Button
+    Friend WithEvents tsPictureTools As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbtnPictureViewer As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnAddPicture2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnRemovePicture2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnManager As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnSaveAll As System.Windows.Forms.ToolStripButton
+    Friend WithEvents pnlCloseButton As System.Windows.Forms.Panel
+    Friend WithEvents tslblAutoSaveTimer As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents AutoSaveTimer As System.Windows.Forms.Timer
+    Friend WithEvents btnTagsEdit As System.Windows.Forms.Button
+    Friend WithEvents lvTags As System.Windows.Forms.ListView
+    Friend WithEvents colHeaderTags As System.Windows.Forms.ColumnHeader
+    Friend WithEvents mnuSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWelcome As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSchedule As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuManage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStudy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblWelcome As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRegisterMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRegister As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuWhyGoPro As System.Windows.Forms.ToolStripMenuItem
+End Class

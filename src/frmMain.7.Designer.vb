@@ -1,0 +1,54 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuBuyProOnline As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExtrasMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFAQ As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbtnHelp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuMailSupport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveAs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCardBox As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNext As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrevious As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTurnAround As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuNewCard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDeleteCard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCardManager As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCardSearch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsNavigation0 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tscmbCards As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents tsQuickSearch As System.Windows.Forms.ToolStrip
+    Friend WithEvents tstxtQuickSearch As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents tsbtnQuickSearch As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuUndo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSelectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbtnGoTo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsFormatMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbtnBold As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnItalics As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnUnderline As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnStrikThrough As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnFontColor As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents tsbtnColorBlack As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsFormatSub As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbtnColorRed As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbtnColorGreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbtnColorBlue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbtnAlignLeft As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnAlignCenter As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnAlignRight As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbtnBullets As System.Windows.Forms.ToolStripButton
+End Class

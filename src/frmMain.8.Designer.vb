@@ -1,0 +1,51 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents spContainerManager As System.Windows.Forms.SplitContainer
+    Friend WithEvents tvFolders As System.Windows.Forms.TreeView
+    Friend WithEvents lvFiles As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader13 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents tsbtnCut As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnCopy As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnTaskCreate As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnPaste As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnFolderCreate As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnDeleteAllFinishedTasks As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents imglstFolderTreeView As System.Windows.Forms.ImageList
+    Friend WithEvents lblNoDownloadsAvailableMessage As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNewFolder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmnuNewFolder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileData As System.Windows.Forms.GroupBox
+    Friend WithEvents pnlFileStatistics As System.Windows.Forms.Panel
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents mnuRename As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbtnRename2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ctxmenuManager As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ctxmnuCut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctxmnuCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctxmnuPaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctxmnuSeparator0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ctxmnuRename As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctxmnuDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctxmnuTaskCreate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctxmnuStudy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctxmnuEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctxmnuProperties As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctxmnuSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lblDescription As System.Windows.Forms.Label
+    Friend WithEvents ctxmenuTasks As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ctxmnuTaskStart As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctxmnuTaskEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ctxmnuTaskDelete As System.Windows.Forms.ToolStripMenuItem
+End Class
