@@ -36,6 +36,7 @@ Module GeneralModule
         ''' None is set apart at 9, so the other modes keep their order-based values 0 to 5.
         ''' </summary>
         None = 9
+        Quit = 10
     End Enum
     Enum EditorControls
         rtfBoxContent
@@ -497,7 +498,7 @@ Module GeneralModule
     'Global variables end here
 
 
-    Public Sub ErrorHandler(ByVal ProcID As Integer, ByVal ErrorNo As Integer, ByVal ErrorDesc As String, ByVal ProgContinue As Boolean, ByVal AdditionalInfo() As String)
+    Public Sub ErrorHandler(ByVal ProcID As Integer, ByVal ErrorNo As Integer, ByVal ErrorDesc As String, ByVal ProgContinue As Boolean, ByVal ParamArray AdditionalInfo() As String)
 
         Dim strError As String
         Dim intCount As Integer
@@ -869,6 +870,59 @@ Module GeneralModule
         ' the next Close has nothing left to do.
         objCompressingStream.Close()
         objTargetFileStream.Close()
+
+    End Sub
+
+    ''' <summary>
+    ''' False, at each start: loads the kept trial state and counts this start and, once, this day.
+    ''' True, when the user starts the trial: starts it if none was ever started. An expired trial
+    ''' stays expired. The state is kept encrypted in the per-user settings.
+    ''' </summary>
+    Public Sub Trial_SetSettings(ByVal bolStartTrial As Boolean)
+
+        Dim strRecord() As String
+        Dim bolStarted As Boolean
+
+        ' Record: started flag | program starts | used days (yyyyMMdd, comma separated)
+        strRecord = SimpleCrypt.Decrypt(GetSetting("Melville", "Bartleby", "Loomis", ""), 836957235).Split("|"c)
+        bolStarted = strRecord.Length = 3 AndAlso strRecord(0) = "1"
+        With AppInfo.TrialRunning
+            .AppStarts = 0
+            .DaysUsed = New Date() {}
+            If bolStarted Then
+                .AppStarts = CInt(Val(strRecord(1)))
+                .DaysUsed = (From strDay In strRecord(2).Split(","c) Where strDay <> "" _
+                             Select Date.ParseExact(strDay, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)).ToArray()
+            End If
+
+            If bolStartTrial Then
+                If bolStarted Then Return
+                bolStarted = True
+            ElseIf AppInfo.Edition = AppEditions.Pro Then
+                .Running = False
+                Return
+            ElseIf Not bolStarted Then
+                .Running = False
+                .Expired = False
+                .DaysRemaining = TrialDaysMax
+                .StartsRemaining = TrialAppStartsMax
+                Return
+            End If
+
+            ' The start that begins the trial counts as its first start.
+            .AppStarts += 1
+            If Array.IndexOf(.DaysUsed, Today) = -1 Then
+                ReDim Preserve .DaysUsed(.DaysUsed.Length)
+                .DaysUsed(.DaysUsed.Length - 1) = Today
+            End If
+            .DaysRemaining = Math.Max(0, TrialDaysMax - .DaysUsed.Length)
+            .StartsRemaining = Math.Max(0, TrialAppStartsMax - .AppStarts)
+            .Expired = .DaysUsed.Length > TrialDaysMax Or .AppStarts > TrialAppStartsMax
+            .Running = Not .Expired
+
+            SaveSetting("Melville", "Bartleby", "Loomis", SimpleCrypt.Encrypt("1|" & .AppStarts & "|" & _
+                String.Join(",", (From datDay In .DaysUsed Select datDay.ToString("yyyyMMdd")).ToArray()), 836957235))
+        End With
 
     End Sub
 

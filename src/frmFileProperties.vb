@@ -38,15 +38,15 @@ Public Class frmFileProperties
     Private Sub txtFileTitle_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFileTitle.Enter
         ' Each text box sets the keyboard's target when entered, so inserted characters go to that
         ' box.
-        GeneralModule.Editor.ScreenKeyboard.Focus = SKTargets.txtFileTitle
+        GeneralModule.Editor.ScreenKeyboard.Focus = EditorScreenKeyboardControls.frmFilePropertiestxtFileTitle
     End Sub
 
     Private Sub txtAuthor_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAuthor.Enter
-        GeneralModule.Editor.ScreenKeyboard.Focus = SKTargets.txtAuthor
+        GeneralModule.Editor.ScreenKeyboard.Focus = EditorScreenKeyboardControls.frmFilePropertiestxtAuthor
     End Sub
 
     Private Sub txtDescription_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDescription.Enter
-        GeneralModule.Editor.ScreenKeyboard.Focus = SKTargets.txtDescription
+        GeneralModule.Editor.ScreenKeyboard.Focus = EditorScreenKeyboardControls.frmFilePropertiestxtDescription
     End Sub
 
 End Class

@@ -353,10 +353,10 @@ Partial Public Class frmMain
 
         Select Case AppInfo.Mode
 
-            Case EnumAppMode.Editor
+            Case AppModes.Editor
                 Editor_Cut()
 
-            Case EnumAppMode.Manager
+            Case AppModes.Manager
                 Manager_Cut()
 
         End Select
@@ -533,10 +533,10 @@ Partial Public Class frmMain
 
         Select Case AppInfo.Mode
 
-            Case EnumAppMode.Editor
+            Case AppModes.Editor
                 Call Editor_Paste()
 
-            Case EnumAppMode.Manager
+            Case AppModes.Manager
                 Manager_Paste("", "")
 
         End Select
@@ -551,10 +551,10 @@ Partial Public Class frmMain
 
         Select Case AppInfo.Mode
 
-            Case EnumAppMode.Editor
+            Case AppModes.Editor
                 Call Editor_Copy()
 
-            Case EnumAppMode.Manager
+            Case AppModes.Manager
                 Manager_Copy()
 
         End Select
@@ -577,7 +577,7 @@ Partial Public Class frmMain
         ' reloads the list for the current card.
         If Editor.IsLoadingTagsToList = True Then Exit Sub
 
-        If AppInfo.Mode <> EnumAppMode.Editor Then
+        If AppInfo.Mode <> AppModes.Editor Then
             Call Editor_Tags_LoadToList(intCardIndex)
         End If
 

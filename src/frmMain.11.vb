@@ -503,8 +503,8 @@ Partial Public Class frmMain
         ' is made.
         Select Case AppInfo.Mode
 
-            Case AppModeEnum.All, AppModeEnum.Tasks, AppModeEnum.Cardbox
-                App_ModeChange(AppModeEnum.Editor, False)
+            Case AppModes.Welcome, AppModes.Tasks, AppModes.Manager
+                App_ModeChange(AppModes.Editor, False)
         End Select
 
         Editor_CreateAndShowNewFile()
@@ -512,8 +512,8 @@ Partial Public Class frmMain
 
     Private Sub mnuNewCardBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewCardBox.Click
         Select Case AppInfo.Mode
-            Case AppModeEnum.All, AppModeEnum.Tasks, AppModeEnum.Cardbox
-                App_ModeChange(AppModeEnum.Editor, False)
+            Case AppModes.Welcome, AppModes.Tasks, AppModes.Manager
+                App_ModeChange(AppModes.Editor, False)
         End Select
 
         Editor_CreateAndShowNewFile()
@@ -523,8 +523,8 @@ Partial Public Class frmMain
         ' A new task switches to Tasks mode only from All or Cardbox mode. Other modes are left as
         ' they are.
         Select Case AppInfo.Mode
-            Case AppModeEnum.All, AppModeEnum.Cardbox
-                App_ModeChange(AppModeEnum.Tasks, False)
+            Case AppModes.Welcome, AppModes.Manager
+                App_ModeChange(AppModes.Tasks, False)
         End Select
 
         Tasks_CreateNewTask(-1, "")

@@ -15,7 +15,7 @@ Partial Public Class frmMain
     Optional ByVal strFilePath As String = "")
 
         ' The free edition without a running trial holds at most 10 tasks.
-        If AppInfo.Edition = AppEditionEnum.Free And AppInfo.TrialRunning.Running = False Then
+        If AppInfo.Edition = AppEditions.Free And AppInfo.TrialRunning.Running = False Then
             If Tasks.Task.Length >= 10 Then
                 frmFreeEditionLimitations.ShowDialog()
                 Exit Sub
@@ -146,8 +146,8 @@ Partial Public Class frmMain
 
         ' Creating a task from the start or manager views switches to the full task view first.
         Select Case AppInfo.Mode
-            Case AppModeEnum.Program_start, AppModeEnum.Manager_wl
-                App_ModeChange(AppModeEnum.Tasks_full, False)
+            Case AppModes.Welcome, AppModes.Manager
+                App_ModeChange(AppModes.Tasks, False)
         End Select
 
         Tasks_CreateNewTask()
@@ -474,10 +474,10 @@ end_loop:
         ' The same edit command edits a task in the task view and opens the selected files in the
         ' manager view.
         Select Case AppInfo.Mode
-            Case AppModeEnum.Tasks_full
+            Case AppModes.Tasks
                 Tasks_EditTask()
 
-            Case AppModeEnum.Manager_wl
+            Case AppModes.Manager
                 Manager_EditorStart()
 
         End Select
@@ -502,7 +502,7 @@ end_loop:
             Dim path As String = My.Computer.FileSystem.CombinePath(Manager.RecentFolder, lvFiles.SelectedItems(i).Text)
             ' Changes mode once, before the first file opens.
             If i = 0 Then
-                App_ModeChange(AppModeEnum.Timer_wl, False)
+                App_ModeChange(AppModes.Study, False)
             End If
             Editor_SelectAndOpenFile(path)
         Next
@@ -514,7 +514,7 @@ end_loop:
         For i As Integer = 0 To lvFiles.SelectedItems.Count - 1
             Dim path As String = My.Computer.FileSystem.CombinePath(Manager.RecentFolder, lvFiles.SelectedItems(i).Text)
             If i = 0 Then
-                App_ModeChange(AppModeEnum.Editor_full, False)
+                App_ModeChange(AppModes.Editor, False)
             End If
             Editor_SelectAndOpenFile(path)
         Next
@@ -535,7 +535,7 @@ end_loop:
         If My.Computer.FileSystem.FileExists(strFilePath) Then
             Tasks.Task(taskIndex).Progress = TaskStatus.Started
             Tasks_ListRefresh()
-            App_ModeChange(AppModeEnum.Timer_wl, False)
+            App_ModeChange(AppModes.Study, False)
             Editor_SelectAndOpenFile(strFilePath)
             Study_Folder_Change(intFolder, True)
         Else

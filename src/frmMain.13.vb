@@ -213,7 +213,7 @@ Partial Public Class frmMain
     Private Sub Manager_GotoDownloads()
         ' The mode change comes first, so the tab control is already showing when its page is
         ' selected.
-        App_ModeChange(AppMode.ManageFiles, False)
+        App_ModeChange(AppModes.Manager, False)
         ' Page index 1 is the page this routine is meant to show.
         tbcManageFiles.SelectedIndex = 1
     End Sub
@@ -478,11 +478,10 @@ Partial Public Class frmMain
                 'SPBOX
                 s = CStr(Downloads.Download(intDownloadIndex). _
                 LocalFilePath)
-                App_ModeChange(AppMode.CreateEditCardFiles, False)
+                App_ModeChange(AppModes.Editor, False)
                 Editor_SelectAndOpenFile(s)
-                ' For a file created from scratch, clearing TargetFilePath makes the next save ask
-                ' for a new location instead of writing over the downloaded file.
-                If Editor.Mode = AppMode.CreateFromScratch Then _
+                ' Clearing TargetFilePath makes the next save ask for a new location instead of
+                ' writing over the downloaded file.
                 Editor.Files(Editor.CurFileIndex).TargetFilePath = ""
                 'Drop the save path. If it's a file created from scratch,
                 'set it to a new file.

@@ -236,8 +236,8 @@ Partial Public Class frmMain
 
     Public Sub Register_GUI_Refresh()
         ' The Pro panel and the register menu are shown only in the LITE edition.
-        pnlWelcomeProVersion.Visible = (AppInfo.Edition = BELVAZA_EDITION.LITE)
-        mnuRegisterMenu.Visible = AppInfo.Edition = BELVAZA_EDITION.LITE
+        pnlWelcomeProVersion.Visible = (AppInfo.Edition = AppEditions.Free)
+        mnuRegisterMenu.Visible = AppInfo.Edition = AppEditions.Free
     End Sub
 
     Private Sub lblNoDownloadsAvailableMessage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblNoDownloadsAvailableMessage.Click
@@ -285,7 +285,7 @@ Partial Public Class frmMain
 
     Private Sub tvFolders_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tvFolders.Enter
         'Set it so when tree view is active so any new task is based on selected item in tree view
-        Manager.LastControlSelected = BELVAZA_GUI_ELEMENTS.TREEVIEW_FOLDERS
+        Manager.LastControlSelected = ManagerControls.TreeView
         'Refresh the state of the toolbar icons/ and toolstripmenuitems
         Manager_ToolBarsAndMenusRefresh()
     End Sub
@@ -298,7 +298,7 @@ Partial Public Class frmMain
 
             ' The base directory itself may be copied but not deleted, cut or renamed; those stay
             ' disabled when RecentFolder is the base directory.
-            Case BELVAZA_GUI_ELEMENTS.TREEVIEW_FOLDERS
+            Case ManagerControls.TreeView
                 'Buttons
                 Me.tsbtnDelete.Enabled = (Me.tvFolders.SelectedNode IsNot Nothing) And Not Folders_AreIdentical(Manager.RecentFolder, AppInfo.Paths.UserBaseDir)
                 Me.tsbtnFolderCreate.Enabled = Me.tvFolders.SelectedNode IsNot Nothing
@@ -326,7 +326,7 @@ Partial Public Class frmMain
 
             ' Rename, task creation and properties need exactly one selected file; the other file
             ' actions need at least one.
-            Case BELVAZA_GUI_ELEMENTS.LISTVIEW_FILES
+            Case ManagerControls.ListView
                 '-Buttons
                 Me.tsbtnDelete.Enabled = Me.lvFiles.SelectedItems.Count > 0
                 Me.tsbtnFolderCreate.Enabled = False
@@ -353,7 +353,7 @@ Partial Public Class frmMain
 
             ' Every item is disabled here. Values not listed in this Select Case leave all items
             ' as they were.
-            Case BELVAZA_GUI_ELEMENTS.OFF
+            Case ManagerControls.DownloadsTab
                 Me.tsbtnDelete.Enabled = False
                 Me.tsbtnFolderCreate.Enabled = False
                 Me.tsbtnStudyStart.Enabled = False
@@ -412,7 +412,7 @@ Partial Public Class frmMain
 
     Private Sub lvFiles_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvFiles.Enter
         'Set it so when File view is active so any new task is based on selected item in File view
-        Manager.LastControlSelected = BELVAZA_GUI_ELEMENTS.LISTVIEW_FILES
+        Manager.LastControlSelected = ManagerControls.ListView
         'Refresh the state of the toolbar icons/ and toolstripmenuitems
         Manager_ToolBarsAndMenusRefresh()
     End Sub

@@ -266,12 +266,12 @@ Partial Public Class frmMain
 
         Select Case AppInfo.Mode
 
-            Case Modes.FileManager
+            Case AppModes.Manager
                 For intNewFolderListIndex As Integer = 0 To lvFiles.Items.Count - 1
                     lvFiles.Items(intNewFolderListIndex).Selected = True
                 Next
 
-            Case Modes.Editor
+            Case AppModes.Editor
 
                 Editor_SelectAll()
 
@@ -283,13 +283,13 @@ Partial Public Class frmMain
 
         Select Case Editor.LastControl
 
-            Case EditorControl.rtfContent
+            Case EditorControls.rtfBoxContent
                 With rtfboxContent
                     .SelectionStart = 0
                     .SelectionLength = .TextLength
                 End With
 
-            Case EditorControl.txtTitle
+            Case EditorControls.txtBoxTitle
                 With txtboxTitle
                     .SelectionStart = 0
                     .SelectionLength = .TextLength
@@ -311,7 +311,7 @@ Partial Public Class frmMain
         If tbcManageFiles.SelectedIndex = TbcManageFilesTabs.Notepad Then
             ' With Notepad as the last control, Manager_Rename returns at once, and Manager_Cut
             ' and Manager_Copy clear any pending entries without storing new ones.
-            Manager.LastControlSelected = ManagerControl.Notepad
+            Manager.LastControlSelected = ManagerControls.DownloadsTab
         End If
 
         Manager_ToolBarsAndMenusRefresh()
@@ -335,10 +335,10 @@ Partial Public Class frmMain
 
         Select Case AppInfo.Mode
 
-            Case Modes.FileManager
+            Case AppModes.Manager
                 Manager_Cut()
 
-            Case Modes.Editor
+            Case AppModes.Editor
                 Editor_Cut()
 
 
@@ -365,7 +365,7 @@ Partial Public Class frmMain
 
         Select Case Manager.LastControlSelected
 
-            Case ManagerControl.Files
+            Case ManagerControls.ListView
 
                 If lvFiles.SelectedItems.Count > 0 Then
                     ReDim Manager.LastFileCut(lvFiles.SelectedItems.Count - 1)
@@ -379,7 +379,7 @@ Partial Public Class frmMain
 
                 End If
 
-            Case ManagerControl.Folders
+            Case ManagerControls.TreeView
                 If Not tvFolders.SelectedNode Is Nothing Then
 
                     ' TreeNode.FullPath starts with the root node's text. Joining it to the parent
@@ -640,7 +640,7 @@ Partial Public Class frmMain
 
         Select Case Manager.LastControlSelected
 
-            Case ManagerControl.Files
+            Case ManagerControls.ListView
 
                 If lvFiles.SelectedItems.Count > 0 Then
                     ReDim Manager.LastFileCopy(lvFiles.SelectedItems.Count - 1)
@@ -653,7 +653,7 @@ Partial Public Class frmMain
                 End If
 
 
-            Case ManagerControl.Folders
+            Case ManagerControls.TreeView
 
                 If Not tvFolders.SelectedNode Is Nothing Then
 
@@ -672,10 +672,10 @@ Partial Public Class frmMain
 
         Select Case AppInfo.Mode
 
-            Case Modes.FileManager
+            Case AppModes.Manager
                 Manager_Copy()
 
-            Case Modes.Editor
+            Case AppModes.Editor
                 Editor_Copy()
 
 
@@ -687,7 +687,7 @@ Partial Public Class frmMain
 
         Select Case AppInfo.Mode
 
-            Case Modes.FileManager
+            Case AppModes.Manager
                 Manager_TaskCreate()
 
         End Select
@@ -725,10 +725,10 @@ Partial Public Class frmMain
 
         Select Case Manager.LastControlSelected
 
-            Case ManagerControl.Notepad
+            Case ManagerControls.DownloadsTab
                 Exit Sub
 
-            Case ManagerControl.Files
+            Case ManagerControls.ListView
 
                 If lvFiles.SelectedItems.Count = 0 Then
                     Exit Sub
@@ -738,7 +738,7 @@ Partial Public Class frmMain
                 Me.Manager_RenameFile(strFilePath, "", ".spbox", strNewFilePath)
                 Me.Manager_FileListRefresh()
 
-            Case ManagerControl.Folders
+            Case ManagerControls.TreeView
                 Me.Manager_FolderRename("", "", strNewFilePath)
 
         End Select

@@ -142,7 +142,7 @@ RenameFile:
         ' Other values leave visibility as it was when the menu last opened.
         Select Case Manager.LastControlSelected
 
-            Case ManagerControls.Files
+            Case ManagerControls.ListView
 
                 Me.ctxmnuSeparator1.Visible = True
                 Me.ctxmnuTaskCreate.Visible = True
@@ -152,7 +152,7 @@ RenameFile:
                 Me.ctxmnuSeparator2.Visible = False
                 Me.ctxmnuFolderCreate.Visible = False
 
-            Case ManagerControls.Folders
+            Case ManagerControls.TreeView
 
                 Me.ctxmnuSeparator1.Visible = False
                 Me.ctxmnuTaskCreate.Visible = False
@@ -170,7 +170,7 @@ RenameFile:
 
         Select Case AppInfo.Mode
 
-            Case ProgramModes.Manager
+            Case AppModes.Manager
 
                 Manager_Rename()
 
@@ -185,11 +185,11 @@ RenameFile:
 
         Select Case AppInfo.Mode
 
-            Case ProgramModes.Tasks
+            Case AppModes.Tasks
 
                 Tasks_DeleteSelected()
 
-            Case ProgramModes.Manager
+            Case AppModes.Manager
 
                 Manager_Delete()
 
@@ -234,11 +234,11 @@ RenameFile:
 
         Select Case Manager.LastControlSelected
 
-            Case ManagerControls.Files
+            Case ManagerControls.ListView
 
                 Manager_FilesDelete()
 
-            Case ManagerControls.Folders
+            Case ManagerControls.TreeView
 
                 Manager_FolderDelete()
 
@@ -437,11 +437,11 @@ RenameFile:
 
         Select Case AppInfo.Mode
 
-            Case ProgramModes.Tasks
+            Case AppModes.Tasks
 
                 Tasks_StartTask()
 
-            Case ProgramModes.Manager
+            Case AppModes.Manager
 
                 Manager_StudyStart()
 
@@ -510,21 +510,21 @@ RenameFile:
 
         Select Case AppInfo.Mode
 
-            Case ProgramModes.Manager
+            Case AppModes.Manager
 
                 Select Case Manager.LastControlSelected
 
-                    Case ManagerControls.Files
+                    Case ManagerControls.ListView
 
                         Manager_FileProperties()
 
-                    Case ManagerControls.Folders
+                    Case ManagerControls.TreeView
 
                         Manager_FolderProperties()
 
                 End Select
 
-            Case ProgramModes.Editor
+            Case AppModes.Editor
 
                 Editor_FilePropertiesShow()
 
@@ -589,7 +589,7 @@ RenameFile:
 
         Select Case AppInfo.Mode
 
-            Case ProgramModes.Manager
+            Case AppModes.Manager
 
                 Manager_Refresh()
 
@@ -614,7 +614,7 @@ RenameFile:
 
         Select Case AppInfo.Mode
 
-            Case ProgramModes.Manager
+            Case AppModes.Manager
 
                 Manager_FolderCreate()
 

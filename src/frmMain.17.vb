@@ -16,12 +16,12 @@ Partial Public Class frmMain
         intCardSide = Editor.Files(intFileIndex).CardSide
 
         Select Case AppInfo.Mode
-            Case AppModeEnum.Editor
+            Case AppModes.Editor
                 ' In editor mode the current side is saved before closing. In study mode there is
                 ' nothing to save.
                 Editor_SaveCardSide(intCardIndex, intCardSide)
                 Editor_CloseFile(intFileIndex, False, False)
-            Case AppModeEnum.Study
+            Case AppModes.Study
                 Editor_CloseFile(intFileIndex, False, True)
         End Select
     End Sub
@@ -29,13 +29,13 @@ Partial Public Class frmMain
 
     Private Sub mnuCloseAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Select Case AppInfo.Mode
-            Case AppModeEnum.Editor
+            Case AppModes.Editor
                 ' Walks from the last file to the first, so that if closing removes an entry, the
                 ' indexes still to be visited stay valid.
                 For i As Integer = Editor.Files.Length - 1 To 0 Step -1
                     Editor_CloseFile(i, False, False)
                 Next
-            Case AppModeEnum.Study
+            Case AppModes.Study
                 For i As Integer = Editor.Files.Length - 1 To 0 Step -1
                     Editor_CloseFile(i, False, True)
                 Next
@@ -320,7 +320,7 @@ ReshowKeyboard:
         intCardIndex = Editor.Files(intFileIndex).CardIndex
         intCardSide = Editor.Files(intFileIndex).CardSide
 
-        If AppInfo.Mode = AppModeEnum.Study Then
+        If AppInfo.Mode = AppModes.Study Then
             Exit Sub
         End If
 
@@ -341,7 +341,7 @@ ReshowKeyboard:
     Private Sub Table_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Table.CellValueChanged
         Dim intFileIndex As Integer = Editor.CurFileIndex
 
-        If AppInfo.Mode <> AppModeEnum.Editor Then
+        If AppInfo.Mode <> AppModes.Editor Then
             Exit Sub
         End If
 
@@ -364,7 +364,7 @@ ReshowKeyboard:
         intCardIndex = Editor.Files(intFileIndex).CardIndex
 
         ' IsLoadingCard keeps programmatic changes to the selection from prompting.
-        If AppInfo.Mode = AppModeEnum.Editor And Editor.IsLoadingCard = False Then
+        If AppInfo.Mode = AppModes.Editor And Editor.IsLoadingCard = False Then
             Select Case MsgBox(My.Resources.MessageStrings.frmMain_FolderNoChangedResetFolderDroppingDate, _
                                 MsgBoxStyle.Question Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.OkCancel)
                 Case MsgBoxResult.Yes

@@ -7,7 +7,7 @@ Partial Public Class frmMain
 
 #Region "Load - Taskbar views"
 
-    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         webbrowser.ObjectForScripting = Me
         webbrowsernews.ObjectForScripting = Me

@@ -43,7 +43,7 @@ Partial Public Class frmMain
     Private Sub tcFileTabs_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcFileTabs.DoubleClick
 
         ' Renaming a card set is only possible in full edit mode.
-        If AppInfo.Mode = EditorModeEnum.fullEdit Then
+        If AppInfo.Mode = AppModes.Editor Then
             'Editormodus Längere Texte
             Call Editor_SetFileName(tcFileTabs.SelectedIndex)
         End If

@@ -22,7 +22,7 @@ Partial Public Class frmMain
     Private Sub txtboxTitle_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtboxTitle.KeyDown
         ' Every key pressed in the title, even one that changes nothing, marks the file changed
         ' outside study mode.
-        If AppInfo.Mode <> App_Modes.KarteiKasten_Study_Mode Then Editor_CardFile_ChangesMade(Editor.CurFileIndex)
+        If AppInfo.Mode <> AppModes.Study Then Editor_CardFile_ChangesMade(Editor.CurFileIndex)
         If e.KeyCode = Keys.Tab Then
 
         End If
@@ -36,7 +36,7 @@ Partial Public Class frmMain
     End Sub
     Private Sub txtboxTitle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtboxTitle.MouseDown
         ' A click into the title also counts as a change outside study mode.
-        If AppInfo.Mode <> App_Modes.KarteiKasten_Study_Mode Then Editor_CardFile_ChangesMade(Editor.CurFileIndex)
+        If AppInfo.Mode <> AppModes.Study Then Editor_CardFile_ChangesMade(Editor.CurFileIndex)
     End Sub
     Private Sub btnCategoriesEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCategoriesEdit.Click
         ' The card index is read before the dialog, and the same index is used afterwards to show
@@ -113,7 +113,7 @@ Partial Public Class frmMain
         End With
     End Sub
 
-    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If txtboxTitle.Focused = True Then
             ' 1 stands for the title box and 0 for the content box. If neither has focus, the
             ' previous value is kept.
@@ -123,7 +123,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Select Case e.CloseReason
             ' Shutdown and Task Manager closes return at once, so none of the saving below runs.
             Case CloseReason.WindowsShutDown, CloseReason.TaskManagerClosing
@@ -133,7 +133,7 @@ Partial Public Class frmMain
             Case CloseReason.UserClosing, CloseReason.FormOwnerClosing, CloseReason.ApplicationExitCall
                 'The user wants to close the program for good:
                 '---------------------------------------------
-                App_ModeChange(App_Modes.close_Mode, False)
+                App_ModeChange(AppModes.Quit, False)
 
                 'Settings and Tasks:
                 '-------------------
@@ -154,7 +154,7 @@ Partial Public Class frmMain
     Private Sub frmMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim CurFileIndex As Integer = Editor.CurFileIndex
 
-        If AppInfo.Mode = App_Modes.Editor_Mode Then
+        If AppInfo.Mode = AppModes.Editor Then
             Editor_Picture_Arrange()
         End If
     End Sub
@@ -307,12 +307,12 @@ Partial Public Class frmMain
         ' blank file, study mode re-enters study mode, and any other mode leaves it open.
         If Editor.Files.Length = 1 Then
             Select Case AppInfo.Mode
-                Case App_Modes.Editor_Mode
+                Case AppModes.Editor
                     Editor_KillAllFiles() 'Avoid an error which will otherwise occur when the file UBound(), ... 0 has to be deleted and thereafter again referenced!
                     Editor_CreateAndShowNewFile()
                     Exit Sub
-                Case App_Modes.KarteiKasten_Study_Mode
-                    App_ModeChange(App_Modes.KarteiKasten_Study_Mode, True)
+                Case AppModes.Study
+                    App_ModeChange(AppModes.Study, True)
                     Exit Sub
                 Case Else
                     Exit Sub
@@ -347,7 +347,7 @@ Partial Public Class frmMain
 
         ' A setting of 0, or any mode other than the editor, clears the label and stops the timer.
         ' Nothing shown here starts it again.
-        If My.Settings.intAutoSaveTime = 0 Or AppInfo.Mode <> App_Modes.Editor_Mode Then
+        If My.Settings.intAutoSaveTime = 0 Or AppInfo.Mode <> AppModes.Editor Then
             tslblAutoSaveTimer.Text = ""
             AutoSaveTimer.Enabled = False
 
@@ -555,7 +555,7 @@ Partial Public Class frmMain
         'Enable toolbar buttons and menues due to their use in the current mode:
         '-----------------------------------------------------------------------
         Select Case AppInfo.Mode
-            Case App_Modes.Welcome_Mode
+            Case AppModes.Welcome
                 mnuWelcome.Checked = True
 
                 tsbtnNew.Enabled = True
@@ -569,7 +569,7 @@ Partial Public Class frmMain
                 mnuNewTask.Enabled = True
                 mnuOpen.Enabled = True
 
-            Case App_Modes.Next_Actions_Mode
+            Case AppModes.Tasks
                 mnuSchedule.Checked = True
 
                 tsbtnNew.Enabled = True
@@ -584,7 +584,7 @@ Partial Public Class frmMain
                 mnuNewTask.Enabled = True
                 mnuOpen.Enabled = True
 
-            Case App_Modes.Files_Management_Mode
+            Case AppModes.Manager
                 mnuManage.Checked = True
 
                 tsbtnNew.Enabled = True
@@ -599,7 +599,7 @@ Partial Public Class frmMain
                 mnuOpen.Enabled = True
                 mnuRefresh.Enabled = True
 
-            Case App_Modes.Editor_Mode
+            Case AppModes.Editor
                 tsbtnNew.Enabled = True
                 tsbtnOpen.Enabled = True
                 tsbtnSave.Enabled = True
@@ -647,7 +647,7 @@ Partial Public Class frmMain
                 mnuShuffleCards.Enabled = True
 
                 mnuEdit.Checked = True
-            Case App_Modes.KarteiKasten_Study_Mode
+            Case AppModes.Study
                 'Text Panel:
                 '-----------
                 tsbtnOpen.Enabled = True
@@ -666,7 +666,7 @@ Partial Public Class frmMain
                 mnuCardSearch.Enabled = PanelCard.Visible
 
                 mnuStudy.Checked = True
-            Case App_Modes.Browser_Mode
+            Case AppModes.OnlineArchive
                 mnuOnlineArchive.Checked = True
         End Select
     End Sub
@@ -682,27 +682,27 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub lblWelcome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblWelcome.Click
-        App_ModeChange(App_Modes.Welcome_Mode, False)
+        App_ModeChange(AppModes.Welcome, False)
     End Sub
 
     Private Sub mnuWelcome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWelcome.Click
-        App_ModeChange(App_Modes.Welcome_Mode, False)
+        App_ModeChange(AppModes.Welcome, False)
     End Sub
 
     Private Sub mnuSchedule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSchedule.Click
-        App_ModeChange(App_Modes.Next_Actions_Mode, False)
+        App_ModeChange(AppModes.Tasks, False)
     End Sub
 
     Private Sub mnuManage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuManage.Click
-        App_ModeChange(App_Modes.Files_Management_Mode, False)
+        App_ModeChange(AppModes.Manager, False)
     End Sub
 
     Private Sub mnuEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEdit.Click
-        App_ModeChange(App_Modes.Editor_Mode, False)
+        App_ModeChange(AppModes.Editor, False)
     End Sub
 
     Private Sub mnuStudy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStudy.Click
-        App_ModeChange(App_Modes.KarteiKasten_Study_Mode, False)
+        App_ModeChange(AppModes.Study, False)
     End Sub
 
     Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click

@@ -29,11 +29,11 @@ Partial Public Class frmMain
 
         Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, CInt(Editor.Files(Editor.CurFileIndex).CardSide))
         Select Case AppInfo.Mode
-            Case Mode.PresentMode
+            Case AppModes.Editor
                 ' Presentation mode moves to the neighbouring deck index and always opens the
                 ' front side.
                 Editor_ViewCard(Editor.Files(Editor.CurFileIndex).CardIndex - 1, 0)
-            Case Mode.StudyMode
+            Case AppModes.Study
                 ' In study mode, Previous and Next step through the folder's CardPointer list by
                 ' position, not through the deck's card indexes.
                 Dim intPosition As Int32 = Study_RetrieveFolderCardIndex(lngFileIndex, lngCardIndex)
@@ -49,9 +49,9 @@ Partial Public Class frmMain
 
         Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, CInt(Editor.Files(Editor.CurFileIndex).CardSide))
         Select Case AppInfo.Mode
-            Case Mode.PresentMode
+            Case AppModes.Editor
                 Editor_ViewCard(Editor.Files(lngFileIndex).CardIndex + 1, 0)
-            Case Mode.StudyMode
+            Case AppModes.Study
                 Dim intPosition As Int32 = Study_RetrieveFolderCardIndex(lngFileIndex, lngCardIndex)
                 Dim lngNewCardIndex As Int32 = Editor.Files(lngFileIndex).Folders(lngFolderIndex).CardPointer(intPosition + 1)
                 Editor_ViewCard(lngNewCardIndex, 0)
@@ -61,7 +61,7 @@ Partial Public Class frmMain
     Private Sub mnuTurnAround_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTurnAround.Click
         Dim lngCardSide As Int32
         ' The other side is chosen before saving, since saving uses the side currently shown.
-        If Editor.Files(Editor.CurFileIndex).CardSide = CardsSides.CardSide_Front Then lngCardSide = CardsSides.CardSide_Back Else lngCardSide = CardsSides.CardSide_Front
+        If Editor.Files(Editor.CurFileIndex).CardSide = CardSideEnum.Front Then lngCardSide = CardSideEnum.Back Else lngCardSide = CardSideEnum.Front
         Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, CInt(Editor.Files(Editor.CurFileIndex).CardSide))
         Editor_ViewCard(Editor.Files(Editor.CurFileIndex).CardIndex, lngCardSide)
     End Sub
@@ -488,18 +488,18 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub lblOnlineArchive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblOnlineArchive.Click
-        App_ModeChange(Mode.OnlineArchiveMode, False)
+        App_ModeChange(AppModes.OnlineArchive, False)
     End Sub
 
     Private Sub mnuOnlineArchive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOnlineArchive.Click
-        App_ModeChange(Mode.OnlineArchiveMode, False)
+        App_ModeChange(AppModes.OnlineArchive, False)
     End Sub
 #End Region
 
 #Region " Editor Picture Thumbnails and Navigation properties "
-    Private Sub frmMain_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         ' Pictures are only rearranged in the two modes that show card pictures.
-        If AppInfo.Mode = Mode.PresentMode Or AppInfo.Mode = Mode.StudyMode Then
+        If AppInfo.Mode = AppModes.Editor Or AppInfo.Mode = AppModes.Study Then
             Editor_Picture_Arrange()
         End If
     End Sub

@@ -228,7 +228,7 @@ ExitPoint:
             .ColumnCount = 1
             ' Presentation mode makes the grid read-only; the same mode disables all edit menus in
             ' Editor_CutCopyPasteRefresh.
-            .ReadOnly = AppInfo.Mode = ApplicationMode.Presentation
+            .ReadOnly = AppInfo.Mode = AppModes.Study
             With Editor
 
                 'Set up table grid, and populate table
@@ -434,7 +434,7 @@ ExitPoint:
         'commands; disable paste if text is not in clipboard.
         'Disable these menus otherwise
 
-        If AppInfo.Mode <> ApplicationMode.Presentation Then
+        If AppInfo.Mode <> AppModes.Study Then
 
             With Editor
                 ' LastControl 1 is the title box and 0 is the card content, per the comments
@@ -826,7 +826,7 @@ ExitPoint:
         ' having no tables when its list is Nothing or slot 0 has an empty name, the slot
         ' Editor_Table_Add reuses; otherwise its full length counts. For example, 3 front and 2
         ' back tables give 5 and block the add.
-        If AppInfo.Edition = AppEdition.Free And Not AppInfo.TrialRunning.Running = True Then
+        If AppInfo.Edition = AppEditions.Free And Not AppInfo.TrialRunning.Running = True Then
             If Editor.Files(intFileIndex).Cards(intCardIndex).FrontTableList Is Nothing OrElse _
             Editor.Files(intFileIndex).Cards(intCardIndex).FrontTableList(0).Name = "" Then
 

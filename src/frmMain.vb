@@ -3,7 +3,7 @@ Imports System.ComponentModel
 Imports System.IO
 
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated(), System.Runtime.InteropServices.ComVisible(True)> _
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 

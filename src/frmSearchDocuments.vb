@@ -24,20 +24,20 @@ Public Class frmSearchDocuments
         If txtboxKeyword.CanFocus Then txtboxKeyword.Focus()
         ' The screen keyboard is shared with the main editor, so its target is reset to the
         ' keyword box each time this dialog gets focus.
-        Editor.ScreenKeyboard.Focus = Editor.ScreenKeyboardFocus.ADDONKEYWORD
+        Editor.ScreenKeyboard.Focus = EditorScreenKeyboardControls.frmSearchtxtboxKeyword
     End Sub
     Private Sub frmSearchDocuments_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If frmScreenKeyboard.Visible Then
-            If AppInfo.Mode <> AppMode.ADDONWINDOW Then
+            If AppInfo.Mode <> AppModes.Editor Then
                 Editor.ScreenKeyboard.IsVisible = False
                 frmScreenKeyboard.Close() 'hide screen keyboard, too
                 Exit Sub
             Else 'set focus to the last focused control, if ScreenkeyBoard visible
                 If frmMain.CanFocus Then frmMain.Focus()
                 If frmMain.txtboxTitle.Focused Then 'Title TextBox
-                    Editor.ScreenKeyboard.Focus = Editor.ScreenKeyboardFocus.TITLE
+                    Editor.ScreenKeyboard.Focus = EditorScreenKeyboardControls.frmMaintxtBoxTitle
                 ElseIf frmMain.rtfboxContent.Focused Then 'Text Content
-                    Editor.ScreenKeyboard.Focus = Editor.ScreenKeyboardFocus.TEXT_FRONT
+                    Editor.ScreenKeyboard.Focus = EditorScreenKeyboardControls.frmMainrtfBoxContent
                 End If
             End If
         End If
@@ -400,31 +400,31 @@ StartSearch:
             intCurCard = .CardIndex
             Select Case .ElementID
                 Case ResultIndexEditorElements.TEXTFRONT '0
-                    intCurSide = CardSide.FRONT
+                    intCurSide = CardSideEnum.Front
                 Case ResultIndexEditorElements.TEXTBACK  '1
-                    intCurSide = CardSide.BACK
+                    intCurSide = CardSideEnum.Back
                 Case ResultIndexEditorElements.CATEGORY  '2
-                    intCurSide = CardSide.FRONT : intTabToSelect = CardPropertiesTabIndex.CLASSIFICATION
+                    intCurSide = CardSideEnum.Front : intTabToSelect = CardPropertiesTabIndex.CLASSIFICATION
                 Case ResultIndexEditorElements.TAG       '3
-                    intCurSide = CardSide.FRONT : intTabToSelect = CardPropertiesTabIndex.CLASSIFICATION
+                    intCurSide = CardSideEnum.Front : intTabToSelect = CardPropertiesTabIndex.CLASSIFICATION
                 Case ResultIndexEditorElements.TITLE     '4
-                    intCurSide = CardSide.FRONT
+                    intCurSide = CardSideEnum.Front
                 Case ResultIndexEditorElements.IMAGE_FRONT '5
-                    intCurSide = CardSide.FRONT : intListIndexToSelect = CardPropertiesTabIndex.IMAGES
+                    intCurSide = CardSideEnum.Front : intListIndexToSelect = CardPropertiesTabIndex.IMAGES
                 Case ResultIndexEditorElements.IMAGE_BACK  '6
-                    intCurSide = CardSide.BACK : intListIndexToSelect = CardPropertiesTabIndex.IMAGES
+                    intCurSide = CardSideEnum.Back : intListIndexToSelect = CardPropertiesTabIndex.IMAGES
                 Case ResultIndexEditorElements.AUDIO_FRONT '7
-                    intCurSide = CardSide.FRONT : intListIndexToSelect = CardPropertiesTabIndex.AUDIO
+                    intCurSide = CardSideEnum.Front : intListIndexToSelect = CardPropertiesTabIndex.AUDIO
                 Case ResultIndexEditorElements.AUDIO_BACK  '8
-                    intCurSide = CardSide.BACK : intListIndexToSelect = CardPropertiesTabIndex.AUDIO
+                    intCurSide = CardSideEnum.Back : intListIndexToSelect = CardPropertiesTabIndex.AUDIO
                 Case ResultIndexEditorElements.TABLE_FRONT '9
-                    intCurSide = CardSide.FRONT : intListIndexToSelect = CardPropertiesTabIndex.TABLES
+                    intCurSide = CardSideEnum.Front : intListIndexToSelect = CardPropertiesTabIndex.TABLES
                 Case ResultIndexEditorElements.TABLE_BACK  '10
-                    intCurSide = CardSide.BACK : intListIndexToSelect = CardPropertiesTabIndex.TABLES
+                    intCurSide = CardSideEnum.Back : intListIndexToSelect = CardPropertiesTabIndex.TABLES
                 Case ResultIndexEditorElements.REFERENCE_FRONT '11
-                    intCurSide = CardSide.FRONT : intListIndexToSelect = CardPropertiesTabIndex.ACTIVE_REFERENCES
+                    intCurSide = CardSideEnum.Front : intListIndexToSelect = CardPropertiesTabIndex.ACTIVE_REFERENCES
                 Case ResultIndexEditorElements.REFERENCE_BACK '12
-                    intCurSide = CardSide.BACK : intListIndexToSelect = CardPropertiesTabIndex.ACTIVE_REFERENCES
+                    intCurSide = CardSideEnum.Back : intListIndexToSelect = CardPropertiesTabIndex.ACTIVE_REFERENCES
             End Select
             ' The result's file becomes the current file before the card is shown, because the
             ' card index belongs to that file.
@@ -473,7 +473,7 @@ StartSearch:
         End If
     End Sub
     Private Sub txtboxKeyword_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtboxKeyword.Enter
-        Editor.ScreenKeyboard.Focus = Editor.ScreenKeyboardFocus.ADDONKEYWORD
+        Editor.ScreenKeyboard.Focus = EditorScreenKeyboardControls.frmSearchtxtboxKeyword
     End Sub
     Private Sub btnScreenKeyboard_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnScreenKeyboard.Click
         If frmScreenKeyboard.Visible = False Then frmScreenKeyboard.Show()

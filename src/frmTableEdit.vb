@@ -62,7 +62,7 @@ Public Class frmTableEdit
 
 
     Private Sub txtName_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtName.Enter
-        editor.ScreenKeyboard.Focus = KeyboardFocus.TableName
+        editor.ScreenKeyboard.Focus = EditorScreenKeyboardControls.frmTableEdittxtName
     End Sub
 
 End Class

@@ -106,7 +106,7 @@ Public Class frmTags
 
         ' The limit counts the listed tags of the whole file, not the card's tags, and runs before
         ' any validation, so at 10 or more even re-checking an existing tag is blocked.
-        If AppInfo.Edition = AppEdition.Free And Not AppInfo.TrialRunning.Running = True AndAlso lvTags.Items.Count >= 10 Then
+        If AppInfo.Edition = AppEditions.Free And Not AppInfo.TrialRunning.Running = True AndAlso lvTags.Items.Count >= 10 Then
             frmFreeEditionLimitations.ShowDialog()
             Exit Sub
         End If
@@ -193,7 +193,7 @@ Public Class frmTags
 #Region "Screen Keyboard - I/O"
 
     Private Sub txtNewTag_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNewTag.Enter
-        Editor.ScreenKeyboard.Focus = FocusSource.txtNewTag
+        Editor.ScreenKeyboard.Focus = EditorScreenKeyboardControls.frmTagstxtNewTag
     End Sub
 
     Private Sub btnScreenKeyboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScreenKeyboard.Click
