@@ -131,20 +131,7 @@ Partial Public Class frmMain
         Throw New NotImplementedException()
     End Sub
 
-    ' Issue 9: tasks
-    Public Sub Welcome_RecentTasks_Refresh()
-        Throw New NotImplementedException()
-    End Sub
-
-    ' Issue 11: downloads and news
-    Public Sub Welcome_NewsBrowser_SetToMode(ByVal bolOnline As Boolean)
-        Throw New NotImplementedException()
-    End Sub
-
     ' Issue 12: welcome, help
-    Public Sub Welcome_RecentFiles_Refresh()
-        Throw New NotImplementedException()
-    End Sub
     Friend Sub App_HelpStart(ByVal Topic As HelpEnum)
         Throw New NotImplementedException()
     End Sub

@@ -40,6 +40,10 @@ Partial Public Class frmMain
         Register_GUI_Refresh()
         AutoSaveTimer.Enabled = My.Settings.intAutoSaveTime > 0
 
+        ReDim Tasks.Task(0)
+
+        ReDim Tasks.Task(0)
+
         AppInfo.Mode = AppModes.None
         App_ModeChange(AppModes.Welcome)
 
@@ -64,6 +68,77 @@ Partial Public Class frmMain
 
     Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExit.Click
         Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The unfinished tasks that are due today or earlier, one row each; Tag is the task index.
+    ''' </summary>
+    Public Sub Welcome_RecentTasks_Refresh()
+
+        Dim lviTask As ListViewItem
+
+        lvWelcomeTasks.Items.Clear()
+        For i As Integer = 0 To Tasks.Task.Length - 1
+            With Tasks.Task(i)
+                .DaysToGo = DateDiff(DateInterval.Day, Today, .TaskDate)
+                If .RecType <> "" And Val(.Progress) <> TaskStatus.finished And .DaysToGo <= 0 Then
+                    lviTask = lvWelcomeTasks.Items.Add(Format(.TaskDate, "Short Date"), If(.RecType = "e", 1, 2))
+                    lviTask.Tag = i
+                    lviTask.SubItems.Add(My.Computer.FileSystem.GetName(.FilePath))
+                    If .Folder = -1 Then
+                        lviTask.SubItems.Add("No Folder selected")
+                    Else
+                        lviTask.SubItems.Add(LocString.EditorFolderLabel(.Folder, AppInfo.LocalLang))
+                    End If
+                End If
+            End With
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' The recent editor and study files on the welcome screen: Tag is the path; unused labels hide.
+    ''' </summary>
+    Public Sub Welcome_RecentFiles_Refresh()
+
+        Dim lblEditorFiles() As Label = {lblEditorRecentFile0, lblEditorRecentFile1, lblEditorRecentFile2, lblEditorRecentFile3, lblEditorRecentFile4}
+        Dim lblStudyFiles() As Label = {lblStudyRecentFile0, lblStudyRecentFile1, lblStudyRecentFile2, lblStudyRecentFile3, lblStudyRecentFile4}
+
+        Welcome_RecentFiles_ToLabels(Settings.RecentFilesEditor, lblEditorFiles)
+        Welcome_RecentFiles_ToLabels(Settings.RecentFilesStudy, lblStudyFiles)
+
+    End Sub
+
+    Private Sub Welcome_RecentFiles_ToLabels(ByVal strFiles() As String, ByVal lblFiles() As Label)
+
+        Dim intLabel As Integer = 0
+
+        ' The lists may hold empty slots; those are skipped.
+        For Each strFile As String In strFiles
+            If intLabel > lblFiles.Length - 1 Then Exit For
+            If strFile <> "" Then
+                lblFiles(intLabel).Text = Space(7) & My.Computer.FileSystem.GetName(strFile)
+                lblFiles(intLabel).Tag = strFile
+                lblFiles(intLabel).Visible = True
+                intLabel += 1
+            End If
+        Next
+        For intLabel = intLabel To lblFiles.Length - 1
+            lblFiles(intLabel).Visible = False
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' Online shows the news page; offline shows the label that offers to try again.
+    ''' </summary>
+    Public Sub Welcome_NewsBrowser_SetToMode(ByVal bolOnline As Boolean)
+
+        webbrowsernews.Visible = bolOnline
+        lblWebBrowserOffline.Visible = Not bolOnline
+        If Not bolOnline Then lblWebBrowserOffline.Text = "Cannot connect to the internet. Check your internet connection and click here."
+        Welcome.WebBrowserOffline = Not bolOnline
+
     End Sub
 
 End Class
