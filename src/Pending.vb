@@ -38,61 +38,6 @@ End Class
 
 Partial Public Class frmMain
 
-    ' Issue 3: card files
-    Public Sub Editor_CreateAndShowNewFile()
-        Throw New NotImplementedException()
-    End Sub
-    Public Function Editor_AddNewCard(ByVal intCardIndex As Integer) As Boolean
-        Throw New NotImplementedException()
-    End Function
-    Public Sub Editor_SelectAndOpenFile(ByVal strFilePath As String)
-        Throw New NotImplementedException()
-    End Sub
-    Public Function Editor_SaveCardFile(ByVal intFileIndex As Integer, Optional ByVal bolInteractive As Boolean = True) As Boolean
-        Throw New NotImplementedException()
-    End Function
-    Public Function Editor_MsgBox_SaveChanges(ByVal bolForceSave As Boolean) As MsgBoxResult
-        Throw New NotImplementedException()
-    End Function
-    Public Sub Editor_CardFile_ChangesMade(ByVal intFileIndex As Integer)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_TabsRefresh()
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_tscmbCards_Refresh()
-        Throw New NotImplementedException()
-    End Sub
-    Friend Function App_GetFileInfo(ByVal strFilePath As String) As CardFileInfoStruct
-        Throw New NotImplementedException()
-    End Function
-
-    ' Issue 4: editor
-    Public Sub Editor_ViewCard(ByVal intCardIndex As Integer, ByVal intCardSide As Integer)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_SaveCardSide(ByVal intCardIndex As Integer, ByVal intCardSide As Integer)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_FormatToolbars_Enabled(ByVal bolEnabled As Boolean)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_ViewCard_LoadTablesToList(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer, ByVal intCardSide As Integer)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_ViewCard_LoadPictures(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer, ByVal intCardSide As Integer, ByVal intImageIndex As Integer)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Thumbnail_Click(ByVal sender As Object, ByVal e As EventArgs, Optional ByVal intPictureIndex As Integer = -1)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_Picture_Arrange()
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_Picture_Remove()
-        Throw New NotImplementedException()
-    End Sub
-
     ' Issue 5: references, tags, categories
     Public Sub Editor_FileReferences_Add(ByVal intFileIndex As Integer, ByVal strReference As String)
         Throw New NotImplementedException()
@@ -109,6 +54,9 @@ Partial Public Class frmMain
     Public Sub Editor_Categories_LoadToList()
         Throw New NotImplementedException()
     End Sub
+    Public Sub Editor_ViewCard_LoadReferencesToList(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer, ByVal intCardSide As Integer)
+        Throw New NotImplementedException()
+    End Sub
 
     ' Issue 6: screen keyboard
     Public Sub Editor_ScreenKeyboard_Close()
@@ -122,12 +70,18 @@ Partial Public Class frmMain
     Public Sub Editor_AddAudio(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer, ByVal intCardSide As Integer)
         Throw New NotImplementedException()
     End Sub
+    Public Sub Editor_ViewCard_LoadAudioToList(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer, ByVal intCardSide As Integer)
+        Throw New NotImplementedException()
+    End Sub
 
     ' Issue 8: study
     Public Function Study_RetrieveFolderCardIndex(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer) As Integer
         Throw New NotImplementedException()
     End Function
     Public Sub Editor_CheckCardDueDate(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer)
+        Throw New NotImplementedException()
+    End Sub
+    Public Sub Study_Folders_Rebuild(ByVal intFileIndex As Integer)
         Throw New NotImplementedException()
     End Sub
 

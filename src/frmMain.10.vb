@@ -116,7 +116,7 @@ Partial Public Class frmMain
                         ' array, so the row bound is read first and kept unchanged, and only the
                         ' column bound moves. Cells in columns past the new bound are dropped,
                         ' which is what the warning above covers.
-                        ReDim Preserve Editor.Files(intFileIndex).Cards(intCardIndex).FrontTableList(intItemIndex).CellContent(intRows, intNewCols)
+                        ReDim Preserve Editor.Files(intFileIndex).Cards(intCardIndex).FrontTableList(intItemIndex).CellContent(intRows, intNewCols - 1)
 
                         'Font size...
                         Editor.Files(intFileIndex).Cards(intCardIndex).FrontTableList(intItemIndex).FontSize = CInt(.numFontSize.Value)
@@ -167,7 +167,7 @@ Partial Public Class frmMain
                         'Cell content (re-dimension the cell array so to respect the number of 
                         'rows and columns in order to minimize loosing already existing content)...
                         intRows = Editor.Files(intFileIndex).Cards(intCardIndex).BackTableList(intItemIndex).CellContent.GetUpperBound(0)
-                        ReDim Preserve Editor.Files(intFileIndex).Cards(intCardIndex).BackTableList(intItemIndex).CellContent(intRows, intNewCols)
+                        ReDim Preserve Editor.Files(intFileIndex).Cards(intCardIndex).BackTableList(intItemIndex).CellContent(intRows, intNewCols - 1)
 
                         'Font size...
                         Editor.Files(intFileIndex).Cards(intCardIndex).BackTableList(intItemIndex).FontSize = CInt(.numFontSize.Value)
@@ -496,8 +496,9 @@ Partial Public Class frmMain
 
             Case 0  'Rich text box, content
                 'Put both formats on the clipboard...
-                Clipboard.SetData(DataFormats.Text, rtfboxContent.SelectedText)
-                Clipboard.SetData(DataFormats.Rtf, rtfboxContent.SelectedRtf)
+                Dim dobClip As New DataObject(DataFormats.Text, rtfboxContent.SelectedText)
+                dobClip.SetData(DataFormats.Rtf, rtfboxContent.SelectedRtf)
+                Clipboard.SetDataObject(dobClip, True)
                 'Delete text...
                 rtfboxContent.SelectedRtf = ""
 
@@ -516,8 +517,9 @@ Partial Public Class frmMain
 
             Case 0  'Rich text box, content
                 'Put both formats on the clipboard...
-                Clipboard.SetData(DataFormats.Text, rtfboxContent.SelectedText)
-                Clipboard.SetData(DataFormats.Rtf, rtfboxContent.SelectedRtf)
+                Dim dobClip As New DataObject(DataFormats.Text, rtfboxContent.SelectedText)
+                dobClip.SetData(DataFormats.Rtf, rtfboxContent.SelectedRtf)
+                Clipboard.SetDataObject(dobClip, True)
 
         End Select
 

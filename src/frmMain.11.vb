@@ -505,18 +505,20 @@ Partial Public Class frmMain
 
             Case AppModes.Welcome, AppModes.Tasks, AppModes.Manager
                 App_ModeChange(AppModes.Editor, False)
+            Case Else
+                ' Entering the editor already creates a new file.
+                Editor_CreateAndShowNewFile()
         End Select
-
-        Editor_CreateAndShowNewFile()
     End Sub
 
     Private Sub mnuNewCardBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewCardBox.Click
         Select Case AppInfo.Mode
             Case AppModes.Welcome, AppModes.Tasks, AppModes.Manager
                 App_ModeChange(AppModes.Editor, False)
+            Case Else
+                ' Entering the editor already creates a new file.
+                Editor_CreateAndShowNewFile()
         End Select
-
-        Editor_CreateAndShowNewFile()
     End Sub
 
     Private Sub mnuNewTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewTask.Click

@@ -6,7 +6,7 @@ Partial Public Class frmMain
 
 #Region "File Menu"
 
-    Private Sub mnuFileClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuFileClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileClose.Click
         Dim intFileIndex As Integer
         Dim intCardIndex As Integer
         Dim intCardSide As Integer
@@ -27,9 +27,10 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub mnuCloseAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCloseAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseAll.Click
         Select Case AppInfo.Mode
             Case AppModes.Editor
+                Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
                 ' Walks from the last file to the first, so that if closing removes an entry, the
                 ' indexes still to be visited stay valid.
                 For i As Integer = Editor.Files.Length - 1 To 0 Step -1
@@ -440,7 +441,7 @@ ReshowKeyboard:
 
 #Region "Shuffle cards"
 
-    Private Sub mnuShuffleCards_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuShuffleCards_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShuffleCards.Click
         Dim intFileIndex As Integer
         Dim intCardIndex As Integer
         Dim intCardSide As Integer

@@ -484,6 +484,10 @@ Partial Public Class frmMain
 
                 Editor_PrepareEditMode()
                 pnlEdit.Visible = True
+                tcFileTabs.Visible = True
+                pnlCloseButton.Visible = True
+                gbTools.Visible = True
+                PanelCard.Visible = True
                 lblEdit.Checked = True
                 Editor_KillAllFiles()
                 Editor_Load_RecentFilesToMenus()

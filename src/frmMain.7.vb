@@ -151,7 +151,7 @@ Partial Public Class frmMain
         End Select
 
     End Sub
-    Private Sub frmMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         Dim CurFileIndex As Integer = Editor.CurFileIndex
 
         If AppInfo.Mode = AppModes.Editor Then
@@ -258,26 +258,26 @@ Partial Public Class frmMain
     Private Sub tsbtnSaveAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnSaveAll.Click
         mnuSaveAll_Click(sender, e)
     End Sub
-    Private Sub lblClose_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lblClose_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblClose.MouseDown
         With lblClose
             .BackColor = Color.DarkBlue
             .BorderStyle = BorderStyle.Fixed3D
         End With
     End Sub
-    Private Sub lblClose_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lblClose_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblClose.MouseHover
         With lblClose
             .BackColor = Color.LightBlue
             .BorderStyle = BorderStyle.FixedSingle
         End With
     End Sub
-    Private Sub lblClose_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lblClose_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblClose.MouseLeave
         With lblClose
             .BackColor = Color.White
             .BorderStyle = BorderStyle.None
         End With
     End Sub
 
-    Private Sub lblClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lblClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblClose.Click
         mnuFileClose_Click(sender, e)
     End Sub
     ''' <summary>
@@ -292,7 +292,10 @@ Partial Public Class frmMain
         Else
             'Show the Editor and the File:
             '-----------------------------
-            If Editor.CurFileIndex <> intFileIndex Then Editor_ViewCard(Editor.Files(intFileIndex).CardIndex, Editor.Files(intFileIndex).CardSide)
+            If Editor.CurFileIndex <> intFileIndex Then
+                Editor.CurFileIndex = intFileIndex
+                Editor_ViewCard(Editor.Files(intFileIndex).CardIndex, Editor.Files(intFileIndex).CardSide)
+            End If
 
             'Save changes (what else? - even if >> bolForceSave = false)
             '-----------------------------------------------------------
@@ -336,7 +339,7 @@ Partial Public Class frmMain
         Editor_ViewCard(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         Editor_tscmbCards_Refresh()
     End Sub
-    Private Sub lblClose_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lblClose_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblClose.MouseUp
         With lblClose
             .BackColor = Color.LightBlue
             .BorderStyle = BorderStyle.Fixed3D

@@ -42,7 +42,7 @@ Partial Public Class frmMain
         End Select
     End Sub
 
-    Private Sub mnuNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNext.Click
+    Private Sub mnuNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNext.Click, tsbtnNavNext.Click
         Dim lngFileIndex As Int32 = Editor.CurFileIndex
         Dim lngCardIndex As Int32 = Editor.Files(lngFileIndex).CardIndex
         Dim lngFolderIndex As Int32 = Editor.Files(lngFileIndex).Cards(lngCardIndex).FolderNo
@@ -521,7 +521,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub picPicture_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles picPicture.DoubleClick
-        tsbtnPictureViewer_Click(sender, e)
+        ' An empty picture box adds a picture; one that shows a picture opens the viewer.
+        If picPicture.Image Is Nothing Then picPicture_DoubleClick(sender, e) Else tsbtnPictureViewer_Click(sender, e)
     End Sub
 #End Region
 

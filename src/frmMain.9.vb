@@ -807,7 +807,7 @@ ExitPoint:
     'Purpose: Adds a table to card
     'Takes: Standard
     'Returns: Standard
-    Private Sub tsbtnAddTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnAddTable.Click
+    Private Sub tsbtnAddTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnAddTable.Click, tsbtnAddTable2.Click
 
         Dim intFileIndex, intCardIndex, intCardSide, intCount, intItemIndex As Integer
 
