@@ -23,12 +23,6 @@ Public Class frmCategories
     Inherits Form
 End Class
 
-' Issue 12: settings
-Public Class frmSettings
-    Inherits Form
-    Friend tbcTabs As New TabControl
-End Class
-
 Partial Public Class frmExportToWord
     ' Issue 13
     Private Function Export_Start() As Boolean
@@ -128,14 +122,6 @@ Partial Public Class frmMain
         Throw New NotImplementedException()
     End Function
     Public Sub Editor_CheckCardDueDate(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer)
-        Throw New NotImplementedException()
-    End Sub
-
-    ' Issue 12: welcome, help
-    Friend Sub App_HelpStart(ByVal Topic As HelpEnum)
-        Throw New NotImplementedException()
-    End Sub
-    Private Sub tsbtnHelp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbtnHelp.Click, mnuHelp.Click
         Throw New NotImplementedException()
     End Sub
 

@@ -510,7 +510,7 @@ Partial Public Class frmMain
         Editor_CreateAndShowNewFile()
     End Sub
 
-    Private Sub mnuNewCardBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewCardBox.Click
+    Private Sub mnuNewCardBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewCardBox.Click, lblEditorNewFile.Click
         Select Case AppInfo.Mode
             Case AppModes.Welcome, AppModes.Tasks, AppModes.Manager
                 App_ModeChange(AppModes.Editor, False)
@@ -519,7 +519,7 @@ Partial Public Class frmMain
         Editor_CreateAndShowNewFile()
     End Sub
 
-    Private Sub mnuNewTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewTask.Click
+    Private Sub mnuNewTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewTask.Click, ctxmnuTaskNew.Click, lblTasksNew.Click
         ' A new task switches to Tasks mode only from All or Cardbox mode. Other modes are left as
         ' they are.
         Select Case AppInfo.Mode

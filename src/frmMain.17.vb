@@ -295,7 +295,7 @@ ReshowKeyboard:
 
 #Region "Links"
 
-    Private Sub mnuBelvaZaontheInternet_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuBelvaZaontheInternet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBelvaZaontheInternet.Click, lblHelpGotoWebSite.Click
         'Visit the official BelvaZa page:
         Dim strURL As String = "http://" & AppInfo.URLs.HomeBelvaZa
 

@@ -36,13 +36,10 @@ Partial Public Class frmMain
         Editor_FolderList_Fill()
         SystemFonts = (From fntFamily In New Drawing.Text.InstalledFontCollection().Families Select fntFamily.Name).ToArray()
         Editor_FontsList_Fill()
+        Tasks_Load()
 
         Register_GUI_Refresh()
         AutoSaveTimer.Enabled = My.Settings.intAutoSaveTime > 0
-
-        ReDim Tasks.Task(0)
-
-        ReDim Tasks.Task(0)
 
         AppInfo.Mode = AppModes.None
         App_ModeChange(AppModes.Welcome)

@@ -436,6 +436,7 @@ Partial Public Class frmMain
                 strContent += "date=" + Tasks.Task(i).TaskDate.ToString(System.Globalization.CultureInfo.InvariantCulture) + ControlChars.Lf
                 ' Each field is one LF-terminated line, so values must not contain line feeds.
                 strContent += "file=" + Tasks.Task(i).FilePath + ControlChars.Lf
+                strContent += "folder=" + Tasks.Task(i).Folder.ToString + ControlChars.Lf
                 strContent += "todo=" + Tasks.Task(i).ToDo + ControlChars.Lf
                 strContent += "progress=" + Tasks.Task(i).Progress.ToString + ControlChars.Lf
                 strContent += "rectype=" + Tasks.Task(i).RecType + ControlChars.Lf

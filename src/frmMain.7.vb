@@ -689,7 +689,7 @@ Partial Public Class frmMain
         App_ModeChange(AppModes.Welcome, False)
     End Sub
 
-    Private Sub mnuSchedule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSchedule.Click
+    Private Sub mnuSchedule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSchedule.Click, lblSchedule.Click, lblTasksGotoTasks.Click
         App_ModeChange(AppModes.Tasks, False)
     End Sub
 
@@ -697,7 +697,7 @@ Partial Public Class frmMain
         App_ModeChange(AppModes.Manager, False)
     End Sub
 
-    Private Sub mnuEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEdit.Click
+    Private Sub mnuEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEdit.Click, lblEdit.Click, lblEditorGotoEditor.Click
         App_ModeChange(AppModes.Editor, False)
     End Sub
 
