@@ -1,14 +1,6 @@
 ' Placeholders for members that the open issues write. Each issue removes its own members from
 ' this file; the project is not done while this file exists.
 
-' Issue 11: downloads
-Public Class DownloadClass
-    Public intDownloadIndex As Integer
-    Public Sub Downloads_Start(ByVal strURL As String)
-        Throw New NotImplementedException()
-    End Sub
-End Class
-
 ' Issue 6: screen keyboard
 Public Class frmScreenKeyboard
     Inherits Form

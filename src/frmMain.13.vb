@@ -69,7 +69,7 @@ Partial Public Class frmMain
                     .Download(i).Controls.pbProgress.Location = _
                     New Point(.Download(i).Controls.lblDesc.Location.X, _
                     .Download(i).Controls.lblDesc.Location.Y)
-                    .Download(i).Controls.pbProgress.Value = 0
+                    .Download(i).Controls.pbProgress.Value = .Download(i).Progress
                     .Download(i).Controls.pbProgress.Visible = _
                     .Download(i).Downloading
                     .Download(i).Controls.btnOpen.Size = _
@@ -109,9 +109,8 @@ Partial Public Class frmMain
         Next
 
         With lblNoDownloadsAvailableMessage
-            ' This checks array length, not visible rows, so entries flagged Removed still count
-            ' as present.
-            .Visible = (Downloads.Download Is Nothing OrElse Downloads.Download.Length = 0)
+            ' Entries flagged Removed do not count as present.
+            .Visible = (Downloads.Download Is Nothing OrElse Downloads.Download.Length = intRemovedItems)
         End With
 
     End Sub

@@ -134,6 +134,9 @@ Partial Public Class frmMain
     ''' <summary>Removes a file from the Downloads GUI, and marks the Downloads Structure accordingly</summary>
     Public Sub Downloads_RemoveDownload(ByVal intDownloadIndex As Integer)
 
+        ' A download still running is stopped first; restored entries never are.
+        If Downloads.Download(intDownloadIndex).Downloading Then DownloadWorkers(intDownloadIndex).Downloads_Cancel()
+
         'Check the file doesn't exist
         If My.Computer.FileSystem.FileExists(Downloads.Download(intDownloadIndex).LocalFilePath) Then
             ' After a successful save the file has already been moved away, so this delete is

@@ -19,6 +19,7 @@ Partial Public Class frmMain
         Editor_KillAllFiles()
 
         App_Settings_Load()
+        App_URLs_Load()
 
         ' The first configuration runs when none was done or the user folder is no longer usable.
         If AppInfo.FirstConfiguration = 0 OrElse AppInfo.Paths.UserBaseDir = "" OrElse Not UserDir_Test(AppInfo.Paths.UserBaseDir) Then
@@ -36,6 +37,8 @@ Partial Public Class frmMain
         Editor_FolderList_Fill()
         SystemFonts = (From fntFamily In New Drawing.Text.InstalledFontCollection().Families Select fntFamily.Name).ToArray()
         Editor_FontsList_Fill()
+        Downloads_DownloadsFile_Open()
+        Downloads_RefreshList()
 
         Register_GUI_Refresh()
         AutoSaveTimer.Enabled = My.Settings.intAutoSaveTime > 0

@@ -576,6 +576,7 @@ Partial Public Class frmMain
 
         Welcome_NewsBrowser_Refresh()
         Welcome_RecentFiles_Refresh()
+        Welcome_RecentDownloads_Refresh()
         ' The trial offer shows only while no trial is running and none has expired.
         lblProStartTrial.Visible = Not (AppInfo.TrialRunning.Running Or AppInfo.TrialRunning.Expired = True)
 

@@ -491,7 +491,7 @@ Partial Public Class frmMain
         App_ModeChange(AppModes.OnlineArchive, False)
     End Sub
 
-    Private Sub mnuOnlineArchive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOnlineArchive.Click
+    Private Sub mnuOnlineArchive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOnlineArchive.Click, lblDownloadsGotoOnlineArchive.Click
         App_ModeChange(AppModes.OnlineArchive, False)
     End Sub
 #End Region

@@ -127,6 +127,28 @@ Namespace My
         End Property
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("www.cardsupport.example")> _
+        Public Property URLHome() As String
+            Get
+                Return CType(Me("URLHome"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("URLHome") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("shop.example")> _
+        Public Property URLPurchase() As String
+            Get
+                Return CType(Me("URLPurchase"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("URLPurchase") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("10")> _
         Public Property intAutoSaveTime() As Integer
             Get
