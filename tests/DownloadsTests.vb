@@ -67,6 +67,20 @@ Public Class DownloadsTests
     End Sub
 
     <Fact>
+    Public Sub CancelStopsRunningDownloadAndLeavesNoFile()
+        Using srvArchive As New StubServer
+            Dim i As Integer = FireDownload(srvArchive, "/files/demo.spbox")
+            Dim frmMainForm As frmMain = TestApp.Start()
+            Assert.True(Downloads.Download(i).Downloading)
+            frmMainForm.Downloads_RemoveDownload(i)
+            TestApp.WaitFor(Function() False, 2)
+            Assert.True(Downloads.Download(i).Removed)
+            Assert.False(File.Exists(Downloads.Download(i).LocalFilePath))
+            frmMainForm.App_ModeChange(AppModes.Welcome)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MissingAddressEndsInErrorPathNotHang()
         Dim intMessages As Integer = 0
         Dim tmrCloser As New Timer With {.Interval = 100}
