@@ -1,14 +1,6 @@
 ' Placeholders for members that the open issues write. Each issue removes its own members from
 ' this file; the project is not done while this file exists.
 
-' Issue 11: downloads
-Public Class DownloadClass
-    Public intDownloadIndex As Integer
-    Public Sub Downloads_Start(ByVal strURL As String)
-        Throw New NotImplementedException()
-    End Sub
-End Class
-
 ' Issue 6: screen keyboard
 Public Class frmScreenKeyboard
     Inherits Form
@@ -21,12 +13,6 @@ End Class
 ' Issue 5: categories
 Public Class frmCategories
     Inherits Form
-End Class
-
-' Issue 12: settings
-Public Class frmSettings
-    Inherits Form
-    Friend tbcTabs As New TabControl
 End Class
 
 Partial Public Class frmExportToWord
@@ -82,14 +68,6 @@ Partial Public Class frmMain
         Throw New NotImplementedException()
     End Sub
     Public Sub Study_Folders_Rebuild(ByVal intFileIndex As Integer)
-        Throw New NotImplementedException()
-    End Sub
-
-    ' Issue 12: welcome, help
-    Friend Sub App_HelpStart(ByVal Topic As HelpEnum)
-        Throw New NotImplementedException()
-    End Sub
-    Private Sub tsbtnHelp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbtnHelp.Click, mnuHelp.Click
         Throw New NotImplementedException()
     End Sub
 
