@@ -227,6 +227,8 @@ Partial Public Class frmMain
             Return False
         End If
 
+        ' A file without a title takes the file's name.
+        If Editor.Files(intFileIndex).TargetFileName = "" Then Editor.Files(intFileIndex).TargetFileName = IO.Path.GetFileNameWithoutExtension(strFilePath)
         App_StatusSet(True, LocString.EditorSavingFile(AppInfo.LocalLang))
         Try
             Editor_CardFile_Write(intFileIndex, strFilePath)
@@ -239,7 +241,6 @@ Partial Public Class frmMain
 
         With Editor.Files(intFileIndex)
             .TargetFilePath = strFilePath
-            If .TargetFileName = "" Then .TargetFileName = IO.Path.GetFileNameWithoutExtension(strFilePath)
             .ChangedSinceLastSaving = False
             .AutoSaveSeconds = My.Settings.intAutoSaveTime * 60
         End With

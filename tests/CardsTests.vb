@@ -43,8 +43,8 @@ Public Class CardsTests
         Dim frmMainForm As frmMain = NewEditorFile()
         Dim strFilePath As String = Path.Combine(TestApp.UserDir, "words.spbox")
         Dim strPicture As String = Path.Combine(TestApp.UserDir, "dot.png")
-        Using bmpDot As New Bitmap(3, 2)
-            bmpDot.Save(strPicture, Imaging.ImageFormat.Png)
+        Using bmpDot As New Drawing.Bitmap(3, 2)
+            bmpDot.Save(strPicture, Drawing.Imaging.ImageFormat.Png)
         End Using
 
         TypeCard(frmMainForm, "first", "front one")
@@ -86,7 +86,7 @@ Public Class CardsTests
             Assert.Equal(New Date(2020, 1, 1), .Cards(0).FolderDroppingDate)
             Assert.Null(.Cards(0).FrontImageList)
             Assert.Equal("dot.png", .Cards(1).FrontImageList(0).Name)
-            Assert.Equal(3, Image.FromFile(.Cards(1).FrontImageList(0).File).Width)
+            Assert.Equal(141L, New FileInfo(.Cards(1).FrontImageList(0).File).Length)
         End With
         Assert.Equal("front one", frmMainForm.rtfboxContent.Text)
         frmMainForm.tsbtnNavTurn.PerformClick()
