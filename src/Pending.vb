@@ -18,11 +18,6 @@ Public Class frmScreenKeyboard
     End Sub
 End Class
 
-' Issue 5: categories
-Public Class frmCategories
-    Inherits Form
-End Class
-
 ' Issue 12: settings
 Public Class frmSettings
     Inherits Form
@@ -90,23 +85,6 @@ Partial Public Class frmMain
         Throw New NotImplementedException()
     End Sub
     Public Sub Editor_Picture_Remove()
-        Throw New NotImplementedException()
-    End Sub
-
-    ' Issue 5: references, tags, categories
-    Public Sub Editor_FileReferences_Add(ByVal intFileIndex As Integer, ByVal strReference As String)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_TagsFileList_AddItem(ByVal intFileIndex As Integer, ByVal strTag As String)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_TagsFileList_RemoveItem(ByVal intFileIndex As Integer, ByVal strTag As String)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_TagsCardList_AddItem(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer, ByVal strTag As String)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_Categories_LoadToList()
         Throw New NotImplementedException()
     End Sub
 

@@ -574,11 +574,13 @@ Partial Public Class frmMain
         intCardIndex = Editor.Files(intFileIndex).CardIndex
 
         ' Ticks made while the tag list is being filled are ignored. Outside Editor mode, a tick
-        ' reloads the list for the current card.
+        ' reloads the list for the current card; in Editor mode it puts the tag on or off the card.
         If Editor.IsLoadingTagsToList = True Then Exit Sub
 
         If AppInfo.Mode <> AppModes.Editor Then
             Call Editor_Tags_LoadToList(intCardIndex)
+        Else
+            Call Editor_TagsCardList_SetItem(intFileIndex, intCardIndex, e.Item.Text, e.Item.Checked)
         End If
 
     End Sub

@@ -78,7 +78,7 @@ Partial Public Class frmMain
 
         ' The file is marked changed whenever the dialog closes, whether or not the category
         ' changed.
-        Editor.Files(Editor.CurFileIndex).ChangedSinceLastSaving = True
+        Editor_CardFile_ChangesMade(Editor.CurFileIndex)
     End Sub
     Public Sub Editor_SearchWindow_Close()
         ' CanFocus is true only when the search form is shown and enabled, so the form is closed
@@ -180,8 +180,9 @@ Partial Public Class frmMain
         ' The search window and screen keyboard are closed around the modal manager.
         frmManager.ShowDialog(Me)
         Editor_ScreenKeyboard_Reshow()
-        ' The current card is shown again so the editor reflects what the manager dialog left
-        ' behind.
+        ' The cards list and the current card are shown again so the editor reflects what the
+        ' manager dialog left behind.
+        Editor_tscmbCards_Refresh()
         Editor_ViewCard(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
     End Sub
 

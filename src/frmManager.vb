@@ -385,9 +385,9 @@ Public Class frmManager
                 Else
                     intImageCount = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).FrontImageList.Length
                 End If
-                ' ReDim with an upper bound of -1 gives a zero-length array, not Nothing. Copied
-                ' cards therefore always carry an array here.
-                ReDim .Cards(intCounter).FrontImageList(intImageCount - 1)
+                ' An empty list stays Nothing (ReDim to -1 would give a zero-length array, which the
+                ' readers index at 0).
+                If intImageCount > 0 Then ReDim .Cards(intCounter).FrontImageList(intImageCount - 1)
 
                 For intCounter2 = 0 To intImageCount - 1
                     strSourceTempFile = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).FrontImageList(intCounter2).File
@@ -414,7 +414,7 @@ Public Class frmManager
                 Else
                     intImageCount = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).BackImageList.Length
                 End If
-                ReDim .Cards(intCounter).BackImageList(intImageCount - 1)
+                If intImageCount > 0 Then ReDim .Cards(intCounter).BackImageList(intImageCount - 1)
 
                 For intCounter2 = 0 To intImageCount - 1
                     strSourceTempFile = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).BackImageList(intCounter2).File
@@ -440,7 +440,7 @@ Public Class frmManager
                 Else
                     intAudioCount = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).FrontAudioList.Length
                 End If
-                ReDim .Cards(intCounter).FrontAudioList(intAudioCount - 1)
+                If intAudioCount > 0 Then ReDim .Cards(intCounter).FrontAudioList(intAudioCount - 1)
 
                 For intCounter2 = 0 To intAudioCount - 1
                     strSourceTempFile = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).FrontAudioList(intCounter2).File
@@ -468,7 +468,7 @@ Public Class frmManager
                 Else
                     intTableCount = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).FrontTableList.Length
                 End If
-                ReDim .Cards(intCounter).FrontTableList(intTableCount - 1)
+                If intTableCount > 0 Then ReDim .Cards(intCounter).FrontTableList(intTableCount - 1)
 
                 For intCounter2 = 0 To intTableCount - 1
                     .Cards(intCounter).FrontTableList(intCounter2) = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).FrontTableList(intCounter2)
@@ -487,7 +487,7 @@ Public Class frmManager
                 Else
                     intAudioCount = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).BackAudioList.Length
                 End If
-                ReDim .Cards(intCounter).BackAudioList(intAudioCount - 1)
+                If intAudioCount > 0 Then ReDim .Cards(intCounter).BackAudioList(intAudioCount - 1)
 
                 For intCounter2 = 0 To intAudioCount - 1
                     strSourceTempFile = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).BackAudioList(intCounter2).File
@@ -513,7 +513,7 @@ Public Class frmManager
                 Else
                     intTableCount = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).BackTableList.Length
                 End If
-                ReDim .Cards(intCounter).BackTableList(intTableCount - 1)
+                If intTableCount > 0 Then ReDim .Cards(intCounter).BackTableList(intTableCount - 1)
 
                 For intCounter2 = 0 To intTableCount - 1
                     .Cards(intCounter).BackTableList(intCounter2) = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).BackTableList(intCounter2)

@@ -56,6 +56,8 @@ Public Class frmTags
 
         'Prepare lvTags for refresh
         lvTags.Items.Clear()
+        ' Ticks set while filling are not user choices (lvTags_ItemChecked).
+        Editor.IsLoadingTagsToList = True
 
         'Cycle through the array of tags
         For i = 0 To Editor.Files(CurFileIndex).TagsAll.Length - 1
@@ -82,6 +84,8 @@ Public Class frmTags
             End If
 
         Next
+
+        Editor.IsLoadingTagsToList = False
 
         'Show number of tags at the status strip
         tslblStatus.Text = lvTags.Items.Count & Space(1) & My.Resources.MessageStrings.frmTags_TagsInTotal
@@ -141,9 +145,7 @@ Public Class frmTags
                         Exit Sub
                     Else
                         'Card is not assigned such a tag, so just assign it
-                        Editor.Files(CurFileIndex).TagsAll(intCount).Count = Editor.Files(CurFileIndex).TagsAll(intCount).Count + 1
-                        ' This branch raises the file-wide Count and checks the item. It does not
-                        ' call Editor_TagsCardList_AddItem.
+                        ' Checking the item puts the tag on the card and counts it (lvTags_ItemChecked).
                         lvExisting.Checked = True
                         Exit Sub
                     End If
@@ -183,6 +185,11 @@ Public Class frmTags
         lvTags.ListViewItemSorter = New ListViewItemComparer(intColIndex)
         'Perform the sort
         lvTags.Sort()
+    End Sub
+
+    Private Sub lvTags_ItemChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles lvTags.ItemChecked
+        If Editor.IsLoadingTagsToList = True Then Exit Sub
+        frmMain.Editor_TagsCardList_SetItem(Editor.CurFileIndex, Editor.Files(Editor.CurFileIndex).CardIndex, e.Item.Text, e.Item.Checked)
     End Sub
 
     Private Sub lvTags_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvTags.SelectedIndexChanged
