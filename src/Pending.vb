@@ -1,14 +1,6 @@
 ' Placeholders for members that the open issues write. Each issue removes its own members from
 ' this file; the project is not done while this file exists.
 
-' Issue 11: downloads
-Public Class DownloadClass
-    Public intDownloadIndex As Integer
-    Public Sub Downloads_Start(ByVal strURL As String)
-        Throw New NotImplementedException()
-    End Sub
-End Class
-
 ' Issue 6: screen keyboard
 Public Class frmScreenKeyboard
     Inherits Form
@@ -16,12 +8,6 @@ Public Class frmScreenKeyboard
     Public Sub ArrangePosition(ByVal frmTarget As Form)
         Throw New NotImplementedException()
     End Sub
-End Class
-
-' Issue 12: settings
-Public Class frmSettings
-    Inherits Form
-    Friend tbcTabs As New TabControl
 End Class
 
 Partial Public Class frmExportToWord
@@ -106,14 +92,6 @@ Partial Public Class frmMain
         Throw New NotImplementedException()
     End Function
     Public Sub Editor_CheckCardDueDate(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer)
-        Throw New NotImplementedException()
-    End Sub
-
-    ' Issue 12: welcome, help
-    Friend Sub App_HelpStart(ByVal Topic As HelpEnum)
-        Throw New NotImplementedException()
-    End Sub
-    Private Sub tsbtnHelp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbtnHelp.Click, mnuHelp.Click
         Throw New NotImplementedException()
     End Sub
 
