@@ -123,14 +123,6 @@ Partial Public Class frmMain
         Throw New NotImplementedException()
     End Sub
 
-    ' Issue 8: study
-    Public Function Study_RetrieveFolderCardIndex(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer) As Integer
-        Throw New NotImplementedException()
-    End Function
-    Public Sub Editor_CheckCardDueDate(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer)
-        Throw New NotImplementedException()
-    End Sub
-
     ' Issue 12: welcome, help
     Friend Sub App_HelpStart(ByVal Topic As HelpEnum)
         Throw New NotImplementedException()

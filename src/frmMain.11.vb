@@ -309,6 +309,7 @@ Partial Public Class frmMain
         End If
 
         Editor_ViewCard(tmpIntIndex, 0)
+        Study_StatusRefresh()
 
     End Sub
     Public Sub Study_DropIntoFirstFolder(ByVal intFileIndex As Object, ByVal intCardIndex As Object)
@@ -386,6 +387,7 @@ Partial Public Class frmMain
         End If
 
         Editor_ViewCard(tmpIntIndex, 0)
+        Study_StatusRefresh()
 
     End Sub
     ' returns card index of FIRST card in next folder that isn't empty.

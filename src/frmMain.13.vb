@@ -132,7 +132,7 @@ Partial Public Class frmMain
         If Not My.Computer.FileSystem.DirectoryExists( _
         Manager.RecentFolder) Then
             'Folder has been deleted OR is formatted improperly.
-            lvFiles.Clear()
+            lvFiles.Items.Clear()
             Exit Sub
         End If
 

@@ -254,6 +254,11 @@ Partial Public Class frmMain
             .FillRectangle(Brushes.Beige, New Rectangle(0, 30, pnlFileStatistics.Width, 25))
             .FillRectangle(Brushes.LightGreen, New Rectangle(0, 55, pnlFileStatistics.Width, 22))
         End With
+        ' The labels let the bands show through; the panel's Paint draws them.
+        For Each ctlLabel As Control In pnlFileStatistics.Controls
+            If TypeOf ctlLabel Is Label Then ctlLabel.BackColor = Color.Transparent
+        Next
+        pnlFileStatistics.Invalidate()
 
         lblFileInfoDesc.Text = FileInfo.Description
         lblFileInfoAuthor.Text = FileInfo.Author

@@ -115,7 +115,7 @@ RenameFile:
             My.Computer.FileSystem.RenameFile(strFilePath, My.Computer.FileSystem.GetName(strNewFilePath))
             ' Set only on success. Callers compare it with what they passed to learn whether the
             ' rename happened.
-            strAcceptedNewFileName = strNewFileName
+            strAcceptedNewFileName = My.Computer.FileSystem.GetName(strNewFilePath)
 
         Catch SystemException As Exception
 
@@ -470,7 +470,7 @@ RenameFile:
 
             .lblFileName.Text = strFilePath
             .lblDateCreated.Text = FileInfo.CreationTime.ToString
-            .lblDateLastChanged.Text = FileInfo.LastAccessTime.ToString
+            .lblDateLastChanged.Text = FileInfo.LastWriteTime.ToString
             ' For example, a length of 1536 bytes gives 1.5 here and the label shows "1536 (1.5
             ' KB)".
             FileSizeKB = Math.Round(FileInfo.Length / 1024, 2)

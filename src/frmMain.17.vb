@@ -399,6 +399,7 @@ ReshowKeyboard:
 
         ' The due date is checked again after the folder or the date changes.
         Editor_CheckCardDueDate(intFileIndex, intCardIndex)
+        Study_Folders_Rebuild(intFileIndex)
     End Sub
 
 #End Region
@@ -521,6 +522,7 @@ getRID:
             ' New position l receives the card that was at old position p(l).
             Editor.Files(intFileIndex).Cards(l) = x(p(l))
         Next
+        Study_Folders_Rebuild(intFileIndex)
 
         Editor_tscmbCards_Refresh()
 

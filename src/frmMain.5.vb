@@ -612,7 +612,7 @@ Partial Public Class frmMain
 
             .Nodes.Clear()
 
-            tnFolders = .Nodes.Add("BelvaZa 2.0", "BelvaZa 2.0", 0)
+            tnFolders = .Nodes.Add(My.Computer.FileSystem.GetName(AppInfo.Paths.UserBaseDir), My.Computer.FileSystem.GetName(AppInfo.Paths.UserBaseDir), 0)
             Manager.LastNodeSelected = tnFolders
 
         End With
@@ -623,6 +623,8 @@ Partial Public Class frmMain
         App_StatusSet(False, "")
 
         tnFolders.ExpandAll()
+        ' The cleared tree has no selection; the current folder is selected again.
+        Manager_SetNewRecentFolder(Manager.RecentFolder)
 
     End Sub
 

@@ -693,7 +693,7 @@ Partial Public Class frmMain
         App_ModeChange(AppModes.Tasks, False)
     End Sub
 
-    Private Sub mnuManage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuManage.Click
+    Private Sub mnuManage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuManage.Click, lblManage.Click
         App_ModeChange(AppModes.Manager, False)
     End Sub
 
@@ -701,7 +701,7 @@ Partial Public Class frmMain
         App_ModeChange(AppModes.Editor, False)
     End Sub
 
-    Private Sub mnuStudy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStudy.Click
+    Private Sub mnuStudy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStudy.Click, lblStudy.Click, lblStudyGotoStudy.Click
         App_ModeChange(AppModes.Study, False)
     End Sub
 

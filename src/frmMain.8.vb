@@ -145,6 +145,7 @@ Partial Public Class frmMain
                 ' Redim Files.Cards once everything is copied over
                 lngOldIndex = .Cards.Length - 2
                 ReDim Preserve .Cards(lngOldIndex)
+                Study_Folders_Rebuild(intFileIndex)
 
                 App_StatusSet(False, "")
                 tsProgBar.Visible = False

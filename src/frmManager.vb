@@ -571,6 +571,7 @@ Public Class frmManager
             End With
 
         Next intCounter
+        frmMain.Study_Folders_Rebuild(TargetFileIndex)
 
 
         'Done
