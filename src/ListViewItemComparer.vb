@@ -23,7 +23,8 @@ Public Class ListViewItemComparer
         Dim dblX, dblY As Double
         Dim datX, datY As Date
 
-        If Double.TryParse(strX, dblX) And Double.TryParse(strY, dblY) Then
+        ' Float takes no group separators, so a date such as 15.12.2025 is not read as a number.
+        If Double.TryParse(strX, Globalization.NumberStyles.Float, Nothing, dblX) And Double.TryParse(strY, Globalization.NumberStyles.Float, Nothing, dblY) Then
             intResult = dblX.CompareTo(dblY)
         ElseIf Date.TryParse(strX, datX) And Date.TryParse(strY, datY) Then
             intResult = datX.CompareTo(datY)
