@@ -31,4 +31,80 @@ Public Class ManagerTests
         End Try
     End Sub
 
+    ''' <summary>Two folders MgrA (with Verbs.spbox) and MgrB in the user folder, shown in Manager mode.</summary>
+    Private Function SetUpFolders(ByVal frmMainForm As frmMain) As String()
+        Dim strA As String = Path.Combine(AppInfo.Paths.UserBaseDir, "MgrA")
+        Dim strB As String = Path.Combine(AppInfo.Paths.UserBaseDir, "MgrB")
+        Directory.CreateDirectory(strA)
+        Directory.CreateDirectory(strB)
+        File.WriteAllText(Path.Combine(strA, "Verbs.spbox"), "")
+        frmMainForm.App_ModeChange(AppModes.Manager)
+        frmMainForm.Manager_Refresh()
+        Return {strA, strB}
+    End Function
+
+    Private Sub TearDown(ByVal frmMainForm As frmMain, ByVal strFolders() As String)
+        frmMainForm.App_ModeChange(AppModes.Welcome)
+        For Each strFolder As String In strFolders
+            If Directory.Exists(strFolder) Then Directory.Delete(strFolder, True)
+        Next
+    End Sub
+
+    Private Sub SelectFile(ByVal frmMainForm As frmMain, ByVal strName As String)
+        frmMainForm.lvFiles.SelectedItems.Clear()
+        frmMainForm.lvFiles.Items.Cast(Of ListViewItem).First(Function(i) i.Text = strName).Selected = True
+        Manager.LastControlSelected = ManagerControls.ListView
+    End Sub
+
+    <Fact>
+    Public Sub CardFileCopyPasteRenameDelete()
+        Dim frmMainForm As frmMain = TestApp.Start()
+        Dim strFolders() As String = SetUpFolders(frmMainForm)
+        Dim strAccepted As String = ""
+        Try
+            frmMainForm.Manager_SetNewRecentFolder(strFolders(0))
+            SelectFile(frmMainForm, "Verbs.spbox")
+            frmMainForm.Manager_Copy()
+            frmMainForm.Manager_SetNewRecentFolder(strFolders(1))
+            frmMainForm.Manager_Paste()
+            Assert.True(File.Exists(Path.Combine(strFolders(0), "Verbs.spbox")))
+            Assert.True(File.Exists(Path.Combine(strFolders(1), "Verbs.spbox")))
+
+            frmMainForm.Manager_RenameFile(Path.Combine(strFolders(1), "Verbs.spbox"), "Nouns", , strAccepted)
+            Assert.Equal("Nouns.spbox", strAccepted)
+            frmMainForm.Manager_FileListRefresh()
+            SelectFile(frmMainForm, "Nouns.spbox")
+            frmMainForm.Manager_Delete()
+            Assert.Empty(Directory.GetFiles(strFolders(1)))
+        Finally
+            TearDown(frmMainForm, strFolders)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FolderCopyPasteRenameDelete()
+        Dim frmMainForm As frmMain = TestApp.Start()
+        Dim strFolders() As String = SetUpFolders(frmMainForm)
+        Dim strCopy As String = Path.Combine(strFolders(1), "MgrA")
+        Try
+            frmMainForm.Manager_SetNewRecentFolder(strFolders(0))
+            Manager.LastControlSelected = ManagerControls.TreeView
+            frmMainForm.Manager_Copy()
+            frmMainForm.Manager_SetNewRecentFolder(strFolders(1))
+            frmMainForm.Manager_Paste()
+            Assert.True(File.Exists(Path.Combine(strCopy, "Verbs.spbox")))
+            ' The rebuilt tree selects the current folder again.
+            Assert.Equal("MgrB", frmMainForm.tvFolders.SelectedNode.Text)
+
+            frmMainForm.Manager_SetNewRecentFolder(strCopy)
+            frmMainForm.Manager_FolderRename("", "Lang")
+            Assert.True(File.Exists(Path.Combine(strFolders(1), "Lang", "Verbs.spbox")))
+            frmMainForm.Manager_Delete()
+            Assert.Empty(Directory.GetDirectories(strFolders(1)))
+            Assert.Equal(strFolders(1), Manager.RecentFolder)
+        Finally
+            TearDown(frmMainForm, strFolders)
+        End Try
+    End Sub
+
 End Class
