@@ -60,17 +60,6 @@ Partial Public Class frmMain
         Throw New NotImplementedException()
     End Sub
 
-    ' Issue 8: study
-    Public Function Study_RetrieveFolderCardIndex(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer) As Integer
-        Throw New NotImplementedException()
-    End Function
-    Public Sub Editor_CheckCardDueDate(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Study_Folders_Rebuild(ByVal intFileIndex As Integer)
-        Throw New NotImplementedException()
-    End Sub
-
     ' Issue 13: export to Word
     Public Sub Editor_ExportToWord()
         Throw New NotImplementedException()
