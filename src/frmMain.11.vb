@@ -309,6 +309,7 @@ Partial Public Class frmMain
         End If
 
         Editor_ViewCard(tmpIntIndex, 0)
+        Study_StatusRefresh()
 
     End Sub
     Public Sub Study_DropIntoFirstFolder(ByVal intFileIndex As Object, ByVal intCardIndex As Object)
@@ -386,6 +387,7 @@ Partial Public Class frmMain
         End If
 
         Editor_ViewCard(tmpIntIndex, 0)
+        Study_StatusRefresh()
 
     End Sub
     ' returns card index of FIRST card in next folder that isn't empty.
@@ -505,18 +507,20 @@ Partial Public Class frmMain
 
             Case AppModes.Welcome, AppModes.Tasks, AppModes.Manager
                 App_ModeChange(AppModes.Editor, False)
+            Case Else
+                ' Entering the editor already creates a new file.
+                Editor_CreateAndShowNewFile()
         End Select
-
-        Editor_CreateAndShowNewFile()
     End Sub
 
     Private Sub mnuNewCardBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewCardBox.Click, lblEditorNewFile.Click
         Select Case AppInfo.Mode
             Case AppModes.Welcome, AppModes.Tasks, AppModes.Manager
                 App_ModeChange(AppModes.Editor, False)
+            Case Else
+                ' Entering the editor already creates a new file.
+                Editor_CreateAndShowNewFile()
         End Select
-
-        Editor_CreateAndShowNewFile()
     End Sub
 
     Private Sub mnuNewTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewTask.Click, ctxmnuTaskNew.Click, lblTasksNew.Click

@@ -6,7 +6,7 @@ Partial Public Class frmMain
 
 #Region "File Menu"
 
-    Private Sub mnuFileClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuFileClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileClose.Click
         Dim intFileIndex As Integer
         Dim intCardIndex As Integer
         Dim intCardSide As Integer
@@ -27,9 +27,10 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub mnuCloseAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCloseAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseAll.Click
         Select Case AppInfo.Mode
             Case AppModes.Editor
+                Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
                 ' Walks from the last file to the first, so that if closing removes an entry, the
                 ' indexes still to be visited stay valid.
                 For i As Integer = Editor.Files.Length - 1 To 0 Step -1
@@ -399,6 +400,7 @@ ReshowKeyboard:
 
         ' The due date is checked again after the folder or the date changes.
         Editor_CheckCardDueDate(intFileIndex, intCardIndex)
+        Study_Folders_Rebuild(intFileIndex)
     End Sub
 
 #End Region
@@ -440,7 +442,7 @@ ReshowKeyboard:
 
 #Region "Shuffle cards"
 
-    Private Sub mnuShuffleCards_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuShuffleCards_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShuffleCards.Click
         Dim intFileIndex As Integer
         Dim intCardIndex As Integer
         Dim intCardSide As Integer
@@ -521,6 +523,7 @@ getRID:
             ' New position l receives the card that was at old position p(l).
             Editor.Files(intFileIndex).Cards(l) = x(p(l))
         Next
+        Study_Folders_Rebuild(intFileIndex)
 
         Editor_tscmbCards_Refresh()
 
