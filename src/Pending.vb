@@ -9,15 +9,6 @@ Public Class DownloadClass
     End Sub
 End Class
 
-' Issue 6: screen keyboard
-Public Class frmScreenKeyboard
-    Inherits Form
-    Friend chkTransparency As New CheckBox
-    Public Sub ArrangePosition(ByVal frmTarget As Form)
-        Throw New NotImplementedException()
-    End Sub
-End Class
-
 ' Issue 5: categories
 Public Class frmCategories
     Inherits Form
@@ -107,19 +98,6 @@ Partial Public Class frmMain
         Throw New NotImplementedException()
     End Sub
     Public Sub Editor_Categories_LoadToList()
-        Throw New NotImplementedException()
-    End Sub
-
-    ' Issue 6: screen keyboard
-    Public Sub Editor_ScreenKeyboard_Close()
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_ScreenKeyboard_Reshow()
-        Throw New NotImplementedException()
-    End Sub
-
-    ' Issue 7: audio
-    Public Sub Editor_AddAudio(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer, ByVal intCardSide As Integer)
         Throw New NotImplementedException()
     End Sub
 

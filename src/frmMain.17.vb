@@ -405,7 +405,7 @@ ReshowKeyboard:
 
 #Region "Special Characters"
 
-    Private Sub tsbtnSpecialChars_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tsbtnSpecialChars_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnSpecialChars.Click
         Editor_SpecialCharsLoad()
     End Sub
 
@@ -432,7 +432,7 @@ ReshowKeyboard:
     End Sub
 
 
-    Private Sub mnuInsertSpecialChar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuInsertSpecialChar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuInsertSpecialChar.Click
         Editor_SpecialCharsLoad()
     End Sub
 
