@@ -7,7 +7,7 @@ Partial Public Class frmMain
     ''' number, 0 on success.
     ''' </summary>
     Private Function Editor_Audio_Mci(ByVal strCommand As String) As Integer
-        Return mciSendString(strCommand, Nothing, 0, 0)
+        Return mciSendString(strCommand, "", 0, 0)
     End Function
 
     ''' <summary>
