@@ -50,14 +50,14 @@ Partial Class frmScreenKeyboard
         Me.pnlChars.AutoScroll = True
         Me.pnlChars.Location = New System.Drawing.Point(4, 30)
         Me.pnlChars.Name = "pnlChars"
-        Me.pnlChars.Size = New System.Drawing.Size(292, 180)
+        Me.pnlChars.Size = New System.Drawing.Size(332, 260)
         Me.pnlChars.TabIndex = 2
         '
         'frmScreenKeyboard
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(300, 214)
+        Me.ClientSize = New System.Drawing.Size(340, 294)
         Me.Controls.Add(Me.pnlChars)
         Me.Controls.Add(Me.chkTransparency)
         Me.Controls.Add(Me.cmbCharMaps)

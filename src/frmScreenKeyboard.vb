@@ -12,15 +12,14 @@ Public Class frmScreenKeyboard
         End Get
     End Property
 
-    Protected Overrides Sub WndProc(ByRef m As Message)
-        ' Only the close box sends SC_CLOSE (WM_SYSCOMMAND); Close() from the program does not, so
-        ' the dialogs that close the keyboard for a while still reopen it.
-        If m.Msg = &H112 AndAlso (m.WParam.ToInt32 And &HFFF0) = &HF060 Then
+    Private Sub frmScreenKeyboard_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Closed by its own close box, the pointer is on the keyboard's title bar: it stays closed and
+        ' keeps its place. Closed by the program (around dialogs), the callers keep the state.
+        If Me.Bounds.Contains(Cursor.Position) And Not Me.RectangleToScreen(Me.ClientRectangle).Contains(Cursor.Position) Then
             Editor.ScreenKeyboard.IsVisible = False
             Editor.ScreenKeyboard.Location = Me.Location
             Editor.ScreenKeyboard.IsTransparent = chkTransparency.Checked
         End If
-        MyBase.WndProc(m)
     End Sub
 
     Private Sub frmScreenKeyboard_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
