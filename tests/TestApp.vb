@@ -12,7 +12,14 @@ Public Module TestApp
 
     Public Function Start() As frmMain
         Dim frmMainForm As frmMain = GarroNia.My.MyProject.Forms.frmMain
-        If frmMainForm.Visible Then Return frmMainForm
+        If frmMainForm.Visible Then
+            ' Each test starts from the Welcome screen, with nothing left to save from the one before.
+            For i As Integer = 0 To Editor.Files.Length - 1
+                Editor.Files(i).ChangedSinceLastSaving = False
+            Next
+            frmMainForm.App_ModeChange(AppModes.Welcome)
+            Return frmMainForm
+        End If
         Directory.CreateDirectory(UserDir)
         GarroNia.My.MySettings.Default.AppUserBaseDir = UserDir
         GarroNia.My.MySettings.Default.AppInitialConfig = 1
