@@ -24,11 +24,33 @@ Public Module TestApp
         GarroNia.My.MySettings.Default.AppUserBaseDir = UserDir
         GarroNia.My.MySettings.Default.AppInitialConfig = 1
         GarroNia.My.MySettings.Default.WelcomeShowNews = False
+        AddHandler tmrWatchdog.Tick, AddressOf Watchdog_Tick
+        tmrWatchdog.Start()
         Dim frmSplashForm As frmSplash = GarroNia.My.MyProject.Forms.frmSplash
         frmSplashForm.Show()
         WaitFor(Function() Not frmSplashForm.Visible, 20)
         Return frmMainForm
     End Function
+
+    Private ReadOnly tmrWatchdog As New Timer With {.Interval = 1000}
+    Private ReadOnly datModalSeen As New Dictionary(Of Form, Date)
+
+    ''' <summary>
+    ''' A modal window that no test answers within 20 seconds is cancelled, so that the run fails
+    ''' instead of hanging.
+    ''' </summary>
+    Private Sub Watchdog_Tick(ByVal sender As Object, ByVal e As EventArgs)
+        For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If frmOpen.Modal Then
+                If Not datModalSeen.ContainsKey(frmOpen) Then datModalSeen(frmOpen) = Now
+                If Now - datModalSeen(frmOpen) > TimeSpan.FromSeconds(20) Then
+                    datModalSeen.Remove(frmOpen)
+                    frmOpen.DialogResult = DialogResult.Cancel
+                    frmOpen.Close()
+                End If
+            End If
+        Next
+    End Sub
 
     ''' <summary>Runs the message loop until the condition holds or the seconds have passed.</summary>
     Public Function WaitFor(ByVal condition As Func(Of Boolean), ByVal seconds As Double) As Boolean
