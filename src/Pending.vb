@@ -1,20 +1,6 @@
 ' Placeholders for members that the open issues write. Each issue removes its own members from
 ' this file; the project is not done while this file exists.
 
-' Issue 6: screen keyboard
-Public Class frmScreenKeyboard
-    Inherits Form
-    Friend chkTransparency As New CheckBox
-    Public Sub ArrangePosition(ByVal frmTarget As Form)
-        Throw New NotImplementedException()
-    End Sub
-End Class
-
-' Issue 5: categories
-Public Class frmCategories
-    Inherits Form
-End Class
-
 Partial Public Class frmExportToWord
     ' Issue 13
     Private Function Export_Start() As Boolean
@@ -23,53 +9,6 @@ Partial Public Class frmExportToWord
 End Class
 
 Partial Public Class frmMain
-
-    ' Issue 5: references, tags, categories
-    Public Sub Editor_FileReferences_Add(ByVal intFileIndex As Integer, ByVal strReference As String)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_TagsFileList_AddItem(ByVal intFileIndex As Integer, ByVal strTag As String)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_TagsFileList_RemoveItem(ByVal intFileIndex As Integer, ByVal strTag As String)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_TagsCardList_AddItem(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer, ByVal strTag As String)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_Categories_LoadToList()
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_ViewCard_LoadReferencesToList(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer, ByVal intCardSide As Integer)
-        Throw New NotImplementedException()
-    End Sub
-
-    ' Issue 6: screen keyboard
-    Public Sub Editor_ScreenKeyboard_Close()
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_ScreenKeyboard_Reshow()
-        Throw New NotImplementedException()
-    End Sub
-
-    ' Issue 7: audio
-    Public Sub Editor_AddAudio(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer, ByVal intCardSide As Integer)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Editor_ViewCard_LoadAudioToList(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer, ByVal intCardSide As Integer)
-        Throw New NotImplementedException()
-    End Sub
-
-    ' Issue 8: study
-    Public Function Study_RetrieveFolderCardIndex(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer) As Integer
-        Throw New NotImplementedException()
-    End Function
-    Public Sub Editor_CheckCardDueDate(ByVal intFileIndex As Integer, ByVal intCardIndex As Integer)
-        Throw New NotImplementedException()
-    End Sub
-    Public Sub Study_Folders_Rebuild(ByVal intFileIndex As Integer)
-        Throw New NotImplementedException()
-    End Sub
 
     ' Issue 13: export to Word
     Public Sub Editor_ExportToWord()

@@ -400,13 +400,14 @@ ReshowKeyboard:
 
         ' The due date is checked again after the folder or the date changes.
         Editor_CheckCardDueDate(intFileIndex, intCardIndex)
+        Study_Folders_Rebuild(intFileIndex)
     End Sub
 
 #End Region
 
 #Region "Special Characters"
 
-    Private Sub tsbtnSpecialChars_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tsbtnSpecialChars_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnSpecialChars.Click
         Editor_SpecialCharsLoad()
     End Sub
 
@@ -433,7 +434,7 @@ ReshowKeyboard:
     End Sub
 
 
-    Private Sub mnuInsertSpecialChar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuInsertSpecialChar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuInsertSpecialChar.Click
         Editor_SpecialCharsLoad()
     End Sub
 
@@ -522,6 +523,7 @@ getRID:
             ' New position l receives the card that was at old position p(l).
             Editor.Files(intFileIndex).Cards(l) = x(p(l))
         Next
+        Study_Folders_Rebuild(intFileIndex)
 
         Editor_tscmbCards_Refresh()
 
