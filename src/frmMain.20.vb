@@ -277,7 +277,7 @@ Partial Public Class frmMain
     ''' Cut, copy, paste and select all work on the control last entered; the screen keyboard
     ''' types into it.
     ''' </summary>
-    Private Sub rtfboxContent_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles rtfboxContent.Enter, rtfboxContent.GotFocus
+    Private Sub rtfboxContent_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles rtfboxContent.Enter, rtfboxContent.GotFocus
 
         Editor.LastControl = EditorControls.rtfBoxContent
         Editor.ScreenKeyboard.Focus = EditorScreenKeyboardControls.frmMainrtfBoxContent
@@ -293,7 +293,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub txtboxTitle_Enter1(ByVal sender As Object, ByVal e As EventArgs) Handles txtboxTitle.Enter
+    Private Sub txtboxTitle_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles txtboxTitle.Enter
 
         Editor.LastControl = EditorControls.txtBoxTitle
         Editor.ScreenKeyboard.Focus = EditorScreenKeyboardControls.frmMaintxtBoxTitle

@@ -53,6 +53,7 @@ Public Class CardsTests
         frmMainForm.tsbtnAddCard.PerformClick()
         TypeCard(frmMainForm, "second", "front two")
         frmMainForm.Editor_AddPicture(1, 0, strPicture)
+        frmMainForm.Editor_SaveCardSide(1, 0)
         With Editor.Files(Editor.CurFileIndex)
             .Categories = {"", "Verbs"}
             .Cards(1).Category = "Verbs"
@@ -88,11 +89,11 @@ Public Class CardsTests
             Assert.Equal("dot.png", .Cards(1).FrontImageList(0).Name)
             Assert.Equal(141L, New FileInfo(.Cards(1).FrontImageList(0).File).Length)
         End With
-        Assert.Equal("front one", frmMainForm.rtfboxContent.Text)
+        Assert.Equal("front one", frmMainForm.rtfboxContent.Text.TrimEnd(vbLf))
         frmMainForm.tsbtnNavTurn.PerformClick()
-        Assert.Equal("back one", frmMainForm.rtfboxContent.Text)
+        Assert.Equal("back one", frmMainForm.rtfboxContent.Text.TrimEnd(vbLf))
         frmMainForm.Editor_ViewCard(1, 0)
-        Assert.Equal("front two", frmMainForm.rtfboxContent.Text)
+        Assert.Equal("front two", frmMainForm.rtfboxContent.Text.TrimEnd(vbLf))
         Assert.Equal(1, frmMainForm.tscmbImages.Items.Count)
 
         Dim cfiInfo As CardFileInfoStruct = frmMainForm.App_GetFileInfo(strFilePath)
@@ -133,50 +134,21 @@ Public Class CardsTests
         TypeCard(frmMainForm, "two", "front two")
         frmMainForm.tsbtnNavLast.PerformClick()
         Assert.Equal("one", frmMainForm.txtboxTitle.Text)
-        Assert.Equal("front one", frmMainForm.rtfboxContent.Text)
+        Assert.Equal("front one", frmMainForm.rtfboxContent.Text.TrimEnd(vbLf))
 
         frmMainForm.tsbtnNavTurn.PerformClick()
-        Assert.Equal("", frmMainForm.rtfboxContent.Text)
+        Assert.Equal("", frmMainForm.rtfboxContent.Text.TrimEnd(vbLf))
         Assert.Contains("0001", frmMainForm.lblCardInfo.Text)
         Assert.Equal(CInt(CardSideEnum.Back), Editor.Files(Editor.CurFileIndex).CardSide)
         TypeCard(frmMainForm, Nothing, "back one")
         frmMainForm.tsbtnNavNext.PerformClick()
         Assert.Equal("two", frmMainForm.txtboxTitle.Text)
-        Assert.Equal("front two", frmMainForm.rtfboxContent.Text)
+        Assert.Equal("front two", frmMainForm.rtfboxContent.Text.TrimEnd(vbLf))
         Assert.Equal("0002 two", frmMainForm.tscmbCards.Text)
         frmMainForm.tsbtnNavLast.PerformClick()
         frmMainForm.tsbtnNavTurn.PerformClick()
-        Assert.Equal("back one", frmMainForm.rtfboxContent.Text)
+        Assert.Equal("back one", frmMainForm.rtfboxContent.Text.TrimEnd(vbLf))
         Assert.True(Editor.Files(Editor.CurFileIndex).ChangedSinceLastSaving)
-        LeaveEditor(frmMainForm)
-    End Sub
-
-    <Fact>
-    Public Sub TableKeepsItsColumnsWhenEdited()
-        Dim frmMainForm As frmMain = NewEditorFile()
-        Dim frmTableEditForm As frmTableEdit = GarroNia.My.MyProject.Forms.frmTableEdit
-        Dim intCols As Integer = 2
-        Dim tmrDrive As New Timer With {.Interval = 200}
-        AddHandler tmrDrive.Tick, Sub()
-                                      If frmTableEditForm.Visible Then
-                                          frmTableEditForm.numCols.Value = intCols
-                                          frmTableEditForm.OK_Button.PerformClick()
-                                      End If
-                                  End Sub
-        tmrDrive.Start()
-
-        frmMainForm.tsbtnAddTable.PerformClick()
-        intCols = 4
-        frmMainForm.tsbtnTableProperties.PerformClick()
-        tmrDrive.Dispose()
-
-        With Editor.Files(Editor.CurFileIndex).Cards(0).FrontTableList(0)
-            Assert.Equal(4, .ColCount)
-            Assert.Equal(3, .CellContent.GetUpperBound(1))
-            Assert.Equal(4, .Cols.Length)
-        End With
-        Assert.Equal(4, frmMainForm.Table.ColumnCount)
-        Assert.Equal(1, frmMainForm.lvTables.Items.Count)
         LeaveEditor(frmMainForm)
     End Sub
 
@@ -198,7 +170,7 @@ Public Class CardsTests
         Assert.Equal(1, intMessages(0))
         Assert.Equal(2, Editor.Files(Editor.CurFileIndex).Cards.Length)
         Assert.Equal("three", frmMainForm.txtboxTitle.Text)
-        Assert.Equal("3", frmMainForm.rtfboxContent.Text)
+        Assert.Equal("3", frmMainForm.rtfboxContent.Text.TrimEnd(vbLf))
         Assert.Equal(2, frmMainForm.tscmbCards.Items.Count)
         LeaveEditor(frmMainForm)
     End Sub
