@@ -29,13 +29,6 @@ Public Class frmSettings
     Friend tbcTabs As New TabControl
 End Class
 
-Partial Public Class frmExportToWord
-    ' Issue 13
-    Private Function Export_Start() As Boolean
-        Throw New NotImplementedException()
-    End Function
-End Class
-
 Partial Public Class frmMain
 
     ' Issue 3: card files
@@ -149,11 +142,6 @@ Partial Public Class frmMain
         Throw New NotImplementedException()
     End Sub
     Private Sub tsbtnHelp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbtnHelp.Click, mnuHelp.Click
-        Throw New NotImplementedException()
-    End Sub
-
-    ' Issue 13: export to Word
-    Public Sub Editor_ExportToWord()
         Throw New NotImplementedException()
     End Sub
 

@@ -158,7 +158,7 @@ Public Class frmExportToHTML
                 If c = 0 And j = 0 Then
                     strPreviousIndex = "centerbox"
                 Else
-                    strPreviousIndex = "card" & ((2 * c) - cEmptyCount).ToString
+                    strPreviousIndex = "card" & ((2 * c) + j - cEmptyCount - 1).ToString
                 End If
 
                 ' The last back side gets no next link. Otherwise the next link is this side's

@@ -65,7 +65,7 @@ Partial Public Class frmMain
 
 #Region "Import"
 
-    Private Sub BelvaZa10FileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BelvaZa10FileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuImportSP1File.Click
         Dim intFileIndex As Integer
         Dim intCardIndex As Integer
         Dim intCardSide As Integer
@@ -541,7 +541,7 @@ getRID:
 
 #Region "Export"
 
-    Private Sub mnuExportToHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuExportToHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExportToHTML.Click
         Dim intFileIndex As Integer
         Dim intCardIndex As Integer
         Dim intCardSide As Integer

@@ -720,7 +720,7 @@ Partial Public Class frmMain
     End Sub
 
     Public Sub Editor_Print()
-        Editor_ExportToWord()
+        Editor_ExportToWord(True)
     End Sub
 
     Private Sub tsbtnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnPrint.Click
