@@ -362,7 +362,7 @@ Namespace Microsoft.Office.Interop.Word
                 Dim strGroup As String = Group(strBody, strDest)
                 If strGroup <> "" Then strBody = strBody.Replace(strGroup, "")
             Next
-            strBody = Regex.Replace(strBody, "^\{\\rtf1|\\(ansicpg\d+|ansi|deff\d+|deflang\d+)(?![a-z])", "")
+            strBody = Regex.Replace(strBody, "^\{\\rtf1|\\(ansicpg\d+|ansi|deff-?\d+|deflang\d+)(?![a-z])", "")
             strBody = Regex.Replace(strBody, "\\f(\d+)", Function(m) If(mapFonts.ContainsKey(m.Groups(1).Value), "\f" & mapFonts(m.Groups(1).Value), "\f0"))
             strBody = Regex.Replace(strBody, "\\(cf|cb|highlight)(\d+)", Function(m) "\" & m.Groups(1).Value & If(CInt(m.Groups(2).Value) < mapColors.Count, mapColors(CInt(m.Groups(2).Value)), 0))
             If Not strBody.TrimEnd().EndsWith("\par") Then strBody &= "\par"
