@@ -65,8 +65,8 @@ Public Class frmExportToHTML
         tslblStatus.Text = My.Resources.MessageStrings.frmExportToHTML_Exporting
 
         With txtOutputPath
-            audioDir = My.Computer.FileSystem.CombinePath(.Text, "audio\")
-            imgDir = My.Computer.FileSystem.CombinePath(.Text, "images\")
+            audioDir = My.Computer.FileSystem.CombinePath(.Text, "audio")
+            imgDir = My.Computer.FileSystem.CombinePath(.Text, "images")
         End With
 
         If My.Computer.FileSystem.DirectoryExists(audioDir) = False Then
