@@ -400,9 +400,9 @@ StartSearch:
             intCurCard = .CardIndex
             Select Case .ElementID
                 Case ResultIndexEditorElements.TEXTFRONT '0
-                    intCurSide = CardSideEnum.Front
+                    intCurSide = CardSideEnum.Front : intTabToSelect = CardPropertiesTabIndex.TEXT
                 Case ResultIndexEditorElements.TEXTBACK  '1
-                    intCurSide = CardSideEnum.Back
+                    intCurSide = CardSideEnum.Back : intTabToSelect = CardPropertiesTabIndex.TEXT
                 Case ResultIndexEditorElements.CATEGORY  '2
                     intCurSide = CardSideEnum.Front : intTabToSelect = CardPropertiesTabIndex.CLASSIFICATION
                 Case ResultIndexEditorElements.TAG       '3
@@ -447,8 +447,8 @@ StartSearch:
                         frmMain.Editor_LVSources_SelectItemFromRefKey(Results(intResultIndex).SourceRefKey)
                 End Select
             End If
-            ' Category and tag hits only open the classification tab, because there is no item to
-            ' select.
+            ' Text hits open the text tab; category and tag hits only open the classification tab,
+            ' because there is no item to select.
             If intTabToSelect <> -1 Then 'tab to select
                 frmMain.tbcCardTabs.SelectTab(intTabToSelect)
             End If

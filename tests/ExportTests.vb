@@ -178,17 +178,18 @@ Public Class ExportTests
         Dim Hit = Function(strCard As String, strIn As String) lstHits.Single(Function(i) i.SubItems(1).Text = strCard And i.SubItems(3).Text = strIn)
         Hit("0002", "Title")
         Hit("0001", "Tag")
+        Hit("0001", "Tag").Selected = True
+        frmSearch.btnJumpTo.PerformClick()
+        Assert.Equal(0, Editor.Files(intFile).CardIndex)
+        Assert.Equal(CInt(CardPropertiesTabIndex.CLASSIFICATION), frm.tbcCardTabs.SelectedIndex)
+
+        frmSearch.lvResults.SelectedItems.Clear()
         Hit("0003", "Text (back)").Selected = True
         frmSearch.btnJumpTo.PerformClick()
         Assert.Equal(2, Editor.Files(intFile).CardIndex)
         Assert.Equal(1, Editor.Files(intFile).CardSide)
         Assert.Equal("A Zebra crossing", frm.rtfboxContent.Text)
-
-        frmSearch.lvResults.SelectedItems.Clear()
-        Hit("0001", "Tag").Selected = True
-        frmSearch.btnJumpTo.PerformClick()
-        Assert.Equal(0, Editor.Files(intFile).CardIndex)
-        Assert.Equal(CInt(CardPropertiesTabIndex.CLASSIFICATION), frm.tbcCardTabs.SelectedIndex)
+        Assert.Equal(CInt(CardPropertiesTabIndex.TEXT), frm.tbcCardTabs.SelectedIndex)
         frmSearch.Close()
         CleanUp()
     End Sub
