@@ -161,7 +161,7 @@ ReshowKeyboard:
                     strLineItems = strCardContent.Split(New Char() {"¶"})
 
                     intCardIndex += 1
-                    Editor_AddNewCard(intCardIndex)
+                    If intCardIndex > 0 Then Editor_AddNewCard(intCardIndex) 'card 0 is the new file's empty card
 
                     With Editor.Files(intFileIndex).Cards(intCardIndex)
                         For i = 0 To strLineItems.Length - 1
