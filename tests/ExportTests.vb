@@ -2,13 +2,14 @@ Imports GarroNia
 
 ''' <summary>Export to Word and HTML, import of .box files and the document search (issues 13, 14).</summary>
 Public Class ExportTests
+    Implements IDisposable
 
     Private ReadOnly frm As frmMain = TestApp.Start()
     Private ReadOnly strWordDir As String = Path.Combine(Path.GetTempPath(), "Word")
 
-    ' A new file with the cards' titles and front/back texts, typed in the editor.
+    ' A new file in the editor with the cards' titles and front/back texts, typed in.
     Private Function NewFile(ByVal ParamArray strCards() As String) As Integer
-        frm.Editor_CreateAndShowNewFile()
+        frm.App_ModeChange(AppModes.Editor)
         Dim intFile As Integer = Editor.CurFileIndex
         For i As Integer = 0 To strCards.Length - 1
             If i > 0 Then frm.Editor_AddNewCard(i)
@@ -16,6 +17,7 @@ Public Class ExportTests
                 frm.Editor_ViewCard(i, intSide)
                 frm.txtboxTitle.Text = strCards(i)
                 frm.rtfboxContent.Text = strCards(i) & IIf(intSide = 0, " front", " back")
+                frm.rtfboxContent.Modified = True
                 frm.Editor_SaveCardSide(i, intSide)
             Next
         Next
@@ -42,10 +44,13 @@ Public Class ExportTests
         End Using
     End Function
 
-    Private Sub CleanUp()
+    ' After each test: back to the Welcome screen with all files closed.
+    Public Sub Dispose() Implements IDisposable.Dispose
         AppInfo.TrialRunning.Running = False
+        For i As Integer = Editor.Files.Length - 1 To 0 Step -1
+            frm.Editor_CloseFile(i, True)
+        Next
         frm.App_ModeChange(AppModes.Welcome)
-        frm.Editor_KillAllFiles()
     End Sub
 
     <Fact>
@@ -64,7 +69,6 @@ Public Class ExportTests
         Assert.True(fiDoc.LastWriteTime >= datStart)
         Assert.Equal({"Alpha", "Alpha front", "Alpha", "Alpha back", "Beta", "Beta front", "Beta", "Beta back"}, TextLines(fiDoc.FullName))
         Assert.Contains("\paperw8391\paperh5953", File.ReadAllText(fiDoc.FullName)) 'A6: 148 x 105 mm
-        CleanUp()
     End Sub
 
     <Fact>
@@ -75,7 +79,7 @@ Public Class ExportTests
         OnForm(Function(f) TypeOf f Is frmExportToWord, Sub(f As frmExportToWord)
                                                              For Each strRange As String In {"5-2", "x", "", "2-4"}
                                                                  f.txtCardRange.Text = strRange
-                                                                 OnForm(Function(m) m IsNot f AndAlso m IsNot frm, Sub(m) m.Close())
+                                                                 OnForm(Function(m) m.GetType.Name.Contains("MessageBox"), Sub(m) m.Close())
                                                                  f.OK_Button.PerformClick()
                                                                  lstStillOpen.Add(f.Visible)
                                                              Next
@@ -83,7 +87,6 @@ Public Class ExportTests
                                                          End Sub)
         frm.mnuExportToWord.PerformClick()
         Assert.Equal({True, True, True, True}, lstStillOpen)
-        CleanUp()
     End Sub
 
     <Fact>
@@ -104,7 +107,6 @@ Public Class ExportTests
         tmrExport.Dispose()
         Assert.True(bolLimits)
         Assert.False(bolExport)
-        CleanUp()
     End Sub
 
     <Fact>
@@ -131,7 +133,6 @@ Public Class ExportTests
         Assert.True(File.Exists(Path.Combine(strOut, "images", "image_1_0_0.jpg")))
         ' Card 2's front (side 2) links back to card 1's back (side 1).
         Assert.Equal("card1", Text.RegularExpressions.Regex.Match(strHtml, "name=""card2"".*?href=""#(\w+)""", Text.RegularExpressions.RegexOptions.Singleline).Groups(1).Value)
-        CleanUp()
     End Sub
 
     <Fact>
@@ -156,8 +157,7 @@ Public Class ExportTests
             Assert.Equal(#1/15/2020#, .Cards(0).FolderDroppingDate)
         End With
         frm.Editor_ViewCard(1, 1)
-        Assert.Equal("Mond", frm.rtfboxContent.Text)
-        CleanUp()
+        Assert.Equal("Mond", frm.rtfboxContent.Text.TrimEnd())
     End Sub
 
     <Fact>
@@ -165,6 +165,7 @@ Public Class ExportTests
         Dim intFile As Integer = NewFile("Alpha", "Zebra", "Gamma")
         frm.Editor_ViewCard(2, 1)
         frm.rtfboxContent.Text = "A Zebra crossing"
+        frm.rtfboxContent.Modified = True
         frm.Editor_SaveCardSide(2, 1)
         Editor.Files(intFile).Cards(0).Tags = {"Zebra"}
         frm.Editor_ViewCard(0, 0)
@@ -188,10 +189,9 @@ Public Class ExportTests
         frmSearch.btnJumpTo.PerformClick()
         Assert.Equal(2, Editor.Files(intFile).CardIndex)
         Assert.Equal(1, Editor.Files(intFile).CardSide)
-        Assert.Equal("A Zebra crossing", frm.rtfboxContent.Text)
+        Assert.Equal("A Zebra crossing", frm.rtfboxContent.Text.TrimEnd())
         Assert.Equal(CInt(CardPropertiesTabIndex.TEXT), frm.tbcCardTabs.SelectedIndex)
         frmSearch.Close()
-        CleanUp()
     End Sub
 
 End Class
