@@ -116,7 +116,7 @@ Partial Public Class frmMain
                         ' array, so the row bound is read first and kept unchanged, and only the
                         ' column bound moves. Cells in columns past the new bound are dropped,
                         ' which is what the warning above covers.
-                        ReDim Preserve Editor.Files(intFileIndex).Cards(intCardIndex).FrontTableList(intItemIndex).CellContent(intRows, intNewCols)
+                        ReDim Preserve Editor.Files(intFileIndex).Cards(intCardIndex).FrontTableList(intItemIndex).CellContent(intRows, intNewCols - 1)
 
                         'Font size...
                         Editor.Files(intFileIndex).Cards(intCardIndex).FrontTableList(intItemIndex).FontSize = CInt(.numFontSize.Value)
@@ -167,7 +167,7 @@ Partial Public Class frmMain
                         'Cell content (re-dimension the cell array so to respect the number of 
                         'rows and columns in order to minimize loosing already existing content)...
                         intRows = Editor.Files(intFileIndex).Cards(intCardIndex).BackTableList(intItemIndex).CellContent.GetUpperBound(0)
-                        ReDim Preserve Editor.Files(intFileIndex).Cards(intCardIndex).BackTableList(intItemIndex).CellContent(intRows, intNewCols)
+                        ReDim Preserve Editor.Files(intFileIndex).Cards(intCardIndex).BackTableList(intItemIndex).CellContent(intRows, intNewCols - 1)
 
                         'Font size...
                         Editor.Files(intFileIndex).Cards(intCardIndex).BackTableList(intItemIndex).FontSize = CInt(.numFontSize.Value)
@@ -496,8 +496,9 @@ Partial Public Class frmMain
 
             Case 0  'Rich text box, content
                 'Put both formats on the clipboard...
-                Clipboard.SetData(DataFormats.Text, rtfboxContent.SelectedText)
-                Clipboard.SetData(DataFormats.Rtf, rtfboxContent.SelectedRtf)
+                Dim dobClip As New DataObject(DataFormats.Text, rtfboxContent.SelectedText)
+                dobClip.SetData(DataFormats.Rtf, rtfboxContent.SelectedRtf)
+                Clipboard.SetDataObject(dobClip, True)
                 'Delete text...
                 rtfboxContent.SelectedRtf = ""
 
@@ -516,8 +517,9 @@ Partial Public Class frmMain
 
             Case 0  'Rich text box, content
                 'Put both formats on the clipboard...
-                Clipboard.SetData(DataFormats.Text, rtfboxContent.SelectedText)
-                Clipboard.SetData(DataFormats.Rtf, rtfboxContent.SelectedRtf)
+                Dim dobClip As New DataObject(DataFormats.Text, rtfboxContent.SelectedText)
+                dobClip.SetData(DataFormats.Rtf, rtfboxContent.SelectedRtf)
+                Clipboard.SetDataObject(dobClip, True)
 
         End Select
 
@@ -574,11 +576,13 @@ Partial Public Class frmMain
         intCardIndex = Editor.Files(intFileIndex).CardIndex
 
         ' Ticks made while the tag list is being filled are ignored. Outside Editor mode, a tick
-        ' reloads the list for the current card.
+        ' reloads the list for the current card; in Editor mode it puts the tag on or off the card.
         If Editor.IsLoadingTagsToList = True Then Exit Sub
 
         If AppInfo.Mode <> AppModes.Editor Then
             Call Editor_Tags_LoadToList(intCardIndex)
+        Else
+            Call Editor_TagsCardList_SetItem(intFileIndex, intCardIndex, e.Item.Text, e.Item.Checked)
         End If
 
     End Sub

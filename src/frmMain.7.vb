@@ -78,7 +78,7 @@ Partial Public Class frmMain
 
         ' The file is marked changed whenever the dialog closes, whether or not the category
         ' changed.
-        Editor.Files(Editor.CurFileIndex).ChangedSinceLastSaving = True
+        Editor_CardFile_ChangesMade(Editor.CurFileIndex)
     End Sub
     Public Sub Editor_SearchWindow_Close()
         ' CanFocus is true only when the search form is shown and enabled, so the form is closed
@@ -151,7 +151,7 @@ Partial Public Class frmMain
         End Select
 
     End Sub
-    Private Sub frmMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         Dim CurFileIndex As Integer = Editor.CurFileIndex
 
         If AppInfo.Mode = AppModes.Editor Then
@@ -180,8 +180,9 @@ Partial Public Class frmMain
         ' The search window and screen keyboard are closed around the modal manager.
         frmManager.ShowDialog(Me)
         Editor_ScreenKeyboard_Reshow()
-        ' The current card is shown again so the editor reflects what the manager dialog left
-        ' behind.
+        ' The cards list and the current card are shown again so the editor reflects what the
+        ' manager dialog left behind.
+        Editor_tscmbCards_Refresh()
         Editor_ViewCard(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
     End Sub
 
@@ -258,26 +259,26 @@ Partial Public Class frmMain
     Private Sub tsbtnSaveAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnSaveAll.Click
         mnuSaveAll_Click(sender, e)
     End Sub
-    Private Sub lblClose_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lblClose_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblClose.MouseDown
         With lblClose
             .BackColor = Color.DarkBlue
             .BorderStyle = BorderStyle.Fixed3D
         End With
     End Sub
-    Private Sub lblClose_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lblClose_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblClose.MouseHover
         With lblClose
             .BackColor = Color.LightBlue
             .BorderStyle = BorderStyle.FixedSingle
         End With
     End Sub
-    Private Sub lblClose_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lblClose_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblClose.MouseLeave
         With lblClose
             .BackColor = Color.White
             .BorderStyle = BorderStyle.None
         End With
     End Sub
 
-    Private Sub lblClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lblClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblClose.Click
         mnuFileClose_Click(sender, e)
     End Sub
     ''' <summary>
@@ -292,7 +293,10 @@ Partial Public Class frmMain
         Else
             'Show the Editor and the File:
             '-----------------------------
-            If Editor.CurFileIndex <> intFileIndex Then Editor_ViewCard(Editor.Files(intFileIndex).CardIndex, Editor.Files(intFileIndex).CardSide)
+            If Editor.CurFileIndex <> intFileIndex Then
+                Editor.CurFileIndex = intFileIndex
+                Editor_ViewCard(Editor.Files(intFileIndex).CardIndex, Editor.Files(intFileIndex).CardSide)
+            End If
 
             'Save changes (what else? - even if >> bolForceSave = false)
             '-----------------------------------------------------------
@@ -336,7 +340,7 @@ Partial Public Class frmMain
         Editor_ViewCard(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         Editor_tscmbCards_Refresh()
     End Sub
-    Private Sub lblClose_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lblClose_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblClose.MouseUp
         With lblClose
             .BackColor = Color.LightBlue
             .BorderStyle = BorderStyle.Fixed3D
@@ -689,19 +693,19 @@ Partial Public Class frmMain
         App_ModeChange(AppModes.Welcome, False)
     End Sub
 
-    Private Sub mnuSchedule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSchedule.Click
+    Private Sub mnuSchedule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSchedule.Click, lblSchedule.Click, lblTasksGotoTasks.Click
         App_ModeChange(AppModes.Tasks, False)
     End Sub
 
-    Private Sub mnuManage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuManage.Click
+    Private Sub mnuManage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuManage.Click, lblManage.Click
         App_ModeChange(AppModes.Manager, False)
     End Sub
 
-    Private Sub mnuEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEdit.Click
+    Private Sub mnuEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEdit.Click, lblEdit.Click, lblEditorGotoEditor.Click
         App_ModeChange(AppModes.Editor, False)
     End Sub
 
-    Private Sub mnuStudy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStudy.Click
+    Private Sub mnuStudy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStudy.Click, lblStudy.Click, lblStudyGotoStudy.Click
         App_ModeChange(AppModes.Study, False)
     End Sub
 
