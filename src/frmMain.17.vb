@@ -66,7 +66,7 @@ Partial Public Class frmMain
 
 #Region "Import"
 
-    Private Sub BelvaZa10FileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BelvaZa10FileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuImportSP1File.Click
         Dim intFileIndex As Integer
         Dim intCardIndex As Integer
         Dim intCardSide As Integer
@@ -162,7 +162,7 @@ ReshowKeyboard:
                     strLineItems = strCardContent.Split(New Char() {"¶"})
 
                     intCardIndex += 1
-                    Editor_AddNewCard(intCardIndex)
+                    If intCardIndex > 0 Then Editor_AddNewCard(intCardIndex) 'card 0 is the new file's empty card
 
                     With Editor.Files(intFileIndex).Cards(intCardIndex)
                         For i = 0 To strLineItems.Length - 1
@@ -544,7 +544,7 @@ getRID:
 
 #Region "Export"
 
-    Private Sub mnuExportToHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuExportToHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExportToHTML.Click
         Dim intFileIndex As Integer
         Dim intCardIndex As Integer
         Dim intCardSide As Integer
