@@ -88,7 +88,9 @@ Partial Public Class frmMain
 
         With Editor.Files(intFileIndex).Cards(intCardIndex)
             strTempFile = My.Computer.FileSystem.GetTempFileName()
-            My.Computer.FileSystem.WriteAllText(strTempFile, rtfboxContent.Rtf, False)
+            ' The closing \par of the last paragraph is left out: Mono's reader turns it into one
+            ' more line break each time the card is shown.
+            My.Computer.FileSystem.WriteAllText(strTempFile, System.Text.RegularExpressions.Regex.Replace(rtfboxContent.Rtf, "\\par\s*}\s*$", "}"), False)
             File_GetCompressedFilePath(strTempFile, If(intCardSide = CardSideEnum.Front, .BodyFrontRTFFile, .BodyBackRTFFile))
             My.Computer.FileSystem.DeleteFile(strTempFile)
 
