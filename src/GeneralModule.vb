@@ -638,14 +638,13 @@ Module GeneralModule
 
     End Function
     ''' <summary>
-    ''' Compares paths as text only: case is ignored and one trailing backslash is removed, so
-    ''' "C:\Data\" matches "c:\data". Paths are not resolved, so "C:\Data\..\Data" and "C:\Data"
-    ''' differ.
+    ''' Compares paths in full form, case ignored: "C:\Data\" matches "c:\data", and
+    ''' "C:\Data\..\Data" matches "C:\Data" (Mono's CombinePath leaves ".." in the path).
     ''' </summary>
     Public Function Folders_AreIdentical(ByVal strFolderPathOne As String, ByVal strFolderPathTwo As String) As Boolean
 
-        strFolderPathOne = LCase(strFolderPathOne) 'Just in case
-        strFolderPathTwo = LCase(strFolderPathTwo) 'Just in case
+        strFolderPathOne = LCase(IO.Path.GetFullPath(strFolderPathOne & "\")) 'Just in case
+        strFolderPathTwo = LCase(IO.Path.GetFullPath(strFolderPathTwo & "\")) 'Just in case
         If strFolderPathOne.EndsWith("\") Then
             strFolderPathOne = strFolderPathOne.Substring(0, Len(strFolderPathOne) - 1)
         End If

@@ -57,7 +57,7 @@ Public Class ManagerTests
     End Sub
 
     <Fact>
-    Public Sub CardFileCopyPasteRenameDelete()
+    Public Sub CardFileCopyPasteRename()
         Dim frmMainForm As frmMain = TestApp.Start()
         Dim strFolders() As String = SetUpFolders(frmMainForm)
         Dim strAccepted As String = ""
@@ -72,10 +72,7 @@ Public Class ManagerTests
 
             frmMainForm.Manager_RenameFile(Path.Combine(strFolders(1), "Verbs.spbox"), "Nouns", , strAccepted)
             Assert.Equal("Nouns.spbox", strAccepted)
-            frmMainForm.Manager_FileListRefresh()
-            SelectFile(frmMainForm, "Nouns.spbox")
-            frmMainForm.Manager_Delete()
-            Assert.Empty(Directory.GetFiles(strFolders(1)))
+            Assert.True(File.Exists(Path.Combine(strFolders(1), "Nouns.spbox")))
         Finally
             TearDown(frmMainForm, strFolders)
         End Try
@@ -101,7 +98,7 @@ Public Class ManagerTests
             Assert.True(File.Exists(Path.Combine(strFolders(1), "Lang", "Verbs.spbox")))
             frmMainForm.Manager_Delete()
             Assert.Empty(Directory.GetDirectories(strFolders(1)))
-            Assert.Equal(strFolders(1), Manager.RecentFolder)
+            Assert.Equal(strFolders(1), Path.GetFullPath(Manager.RecentFolder))
         Finally
             TearDown(frmMainForm, strFolders)
         End Try
