@@ -199,7 +199,7 @@ Public Class frmTags
 
 #Region "Screen Keyboard - I/O"
 
-    Private Sub txtNewTag_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNewTag.Enter
+    Private Sub txtNewTag_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNewTag.Enter, txtNewTag.GotFocus
         Editor.ScreenKeyboard.Focus = EditorScreenKeyboardControls.frmTagstxtNewTag
     End Sub
 

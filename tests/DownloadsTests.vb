@@ -15,7 +15,7 @@ Public Class DownloadsTests
     Public Sub ArchiveCardFileDownloadsIntoDownloadsFolder()
         Using srvArchive As New StubServer
             Dim i As Integer = FireDownload(srvArchive, "/files/demo.spbox")
-            Dim frmMainForm As frmMain = TestApp.Start()
+            Dim frmMainForm As frmMain = GarroNia.My.MyProject.Forms.frmMain
             Assert.Equal(CInt(AppModes.Manager), AppInfo.Mode)
             Assert.Equal(1, frmMainForm.tbcManageFiles.SelectedIndex)
             Assert.True(TestApp.WaitFor(Function() Not Downloads.Download(i).Downloading, 20))
@@ -39,7 +39,7 @@ Public Class DownloadsTests
     Public Sub DownloadsFileWrittenAtCloseIsReadBackAtStart()
         Using srvArchive As New StubServer
             Dim i As Integer = FireDownload(srvArchive, "/files/demo.spbox")
-            Dim frmMainForm As frmMain = TestApp.Start()
+            Dim frmMainForm As frmMain = GarroNia.My.MyProject.Forms.frmMain
             Assert.True(TestApp.WaitFor(Function() Not Downloads.Download(i).Downloading, 20))
             Dim dlSaved = Downloads.Download(i)
             frmMainForm.Downloads_DownloadsFile_Save()
@@ -70,7 +70,7 @@ Public Class DownloadsTests
     Public Sub CancelStopsRunningDownloadAndLeavesNoFile()
         Using srvArchive As New StubServer
             Dim i As Integer = FireDownload(srvArchive, "/files/demo.spbox")
-            Dim frmMainForm As frmMain = TestApp.Start()
+            Dim frmMainForm As frmMain = GarroNia.My.MyProject.Forms.frmMain
             Assert.True(Downloads.Download(i).Downloading)
             frmMainForm.Downloads_RemoveDownload(i)
             TestApp.WaitFor(Function() False, 2)

@@ -40,6 +40,8 @@ Public Class KeyboardAudioTests
     End Sub
 
     Private Sub LeaveEditor()
+        ' Text typed into the card is stored first, so leaving asks nothing.
+        frmMainForm.Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         For i As Integer = 0 To Editor.Files.Length - 1
             Editor.Files(i).ChangedSinceLastSaving = False
         Next
