@@ -128,7 +128,7 @@ Public Class frmCategories
 
 #Region "Screen Keyboard - I/O"
 
-    Private Sub txtNewCat_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNewCat.Enter
+    Private Sub txtNewCat_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNewCat.Enter, txtNewCat.GotFocus
         Editor.ScreenKeyboard.Focus = EditorScreenKeyboardControls.frmCategoriestxtNewCat
     End Sub
 
