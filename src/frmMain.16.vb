@@ -397,7 +397,8 @@ RenameFile:
                 Else
                     Try
 
-                        My.Computer.FileSystem.DeleteFile(strFilesToDelArray(i), FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                        ' FileIO.FileSystem directly: Mono's My.Computer.FileSystem.DeleteFile with these options deletes a directory.
+                        FileIO.FileSystem.DeleteFile(strFilesToDelArray(i), FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin)
 
                     Catch OpCancEx As OperationCanceledException
 

@@ -222,10 +222,11 @@ ExitPoint:
         With Me.Table
             ' IsLoadingTable is already set, so the cell writes below do not run
             ' Editor_Table_Save, and the list selection near the end does not reload through
-            ' lvTables_SelectedIndexChanged. Shrinking to one row and one column first drops the
-            ' previous table's extra rows and columns before the real size is set.
+            ' lvTables_SelectedIndexChanged. Shrinking to one row and no column first drops the
+            ' previous table's rows and columns before the real size is set (Mono's grid gives a
+            ' kept new-row no cells for columns added later).
             .RowCount = 1
-            .ColumnCount = 1
+            .ColumnCount = 0
             ' Presentation mode makes the grid read-only; the same mode disables all edit menus in
             ' Editor_CutCopyPasteRefresh.
             .ReadOnly = AppInfo.Mode = AppModes.Study

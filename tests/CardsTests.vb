@@ -175,4 +175,37 @@ Public Class CardsTests
         LeaveEditor(frmMainForm)
     End Sub
 
+    ''' <summary>Answers the table dialog with intCols columns and OK.</summary>
+    Private Function AnswerTableEdit(ByVal intCols As Integer) As Timer
+        Dim tmrAnswer As New Timer With {.Interval = 200}
+        AddHandler tmrAnswer.Tick, Sub()
+                                       For Each frmEdit As frmTableEdit In Application.OpenForms.OfType(Of frmTableEdit).ToArray()
+                                           frmEdit.numCols.Value = intCols
+                                           frmEdit.OK_Button.PerformClick()
+                                       Next
+                                   End Sub
+        tmrAnswer.Start()
+        Return tmrAnswer
+    End Function
+
+    <Fact>
+    Public Sub TableAddedAndEditedKeepsItsColumns()
+        Dim frmMainForm As frmMain = NewEditorFile()
+        Dim tmrAnswer As Timer = AnswerTableEdit(2)
+        frmMainForm.tsbtnAddTable.PerformClick()
+        tmrAnswer.Dispose()
+        Assert.Equal(2, frmMainForm.Table.ColumnCount)
+        frmMainForm.Table.Item(1, 0).Value = "b1"
+        frmMainForm.Table_CellEndEdit(frmMainForm.Table, New DataGridViewCellEventArgs(1, 0))
+
+        tmrAnswer = AnswerTableEdit(4)
+        frmMainForm.tsbtnTableProperties.PerformClick()
+        tmrAnswer.Dispose()
+        Assert.Equal(4, frmMainForm.Table.ColumnCount)
+        Assert.Equal(3, frmMainForm.Table.RowCount)
+        Assert.Equal("b1", frmMainForm.Table.Item(1, 0).Value)
+        Assert.Equal(4, Editor.Files(Editor.CurFileIndex).Cards(0).FrontTableList(0).ColCount)
+        LeaveEditor(frmMainForm)
+    End Sub
+
 End Class

@@ -57,7 +57,7 @@ Public Class ManagerTests
     End Sub
 
     <Fact>
-    Public Sub CardFileCopyPasteRename()
+    Public Sub CardFileCopyPasteRenameDelete()
         Dim frmMainForm As frmMain = TestApp.Start()
         Dim strFolders() As String = SetUpFolders(frmMainForm)
         Dim strAccepted As String = ""
@@ -72,7 +72,10 @@ Public Class ManagerTests
 
             frmMainForm.Manager_RenameFile(Path.Combine(strFolders(1), "Verbs.spbox"), "Nouns", , strAccepted)
             Assert.Equal("Nouns.spbox", strAccepted)
-            Assert.True(File.Exists(Path.Combine(strFolders(1), "Nouns.spbox")))
+            frmMainForm.Manager_FileListRefresh()
+            SelectFile(frmMainForm, "Nouns.spbox")
+            frmMainForm.Manager_Delete()
+            Assert.Empty(Directory.GetFiles(strFolders(1)))
         Finally
             TearDown(frmMainForm, strFolders)
         End Try
