@@ -223,8 +223,8 @@ ExitPoint:
             ' IsLoadingTable is already set, so the cell writes below do not run
             ' Editor_Table_Save, and the list selection near the end does not reload through
             ' lvTables_SelectedIndexChanged. Shrinking to one row and no column first drops the
-            ' previous table's rows and columns before the real size is set (Mono's grid gives a
-            ' kept new-row no cells for columns added later).
+            ' previous table's rows and columns before the real size is set (under Mono, a new row
+            ' that is kept gets no cells for columns added later).
             .RowCount = 1
             .ColumnCount = 0
             ' Presentation mode makes the grid read-only; the same mode disables all edit menus in
