@@ -88,4 +88,23 @@ Public Class ShellTests
         Assert.Equal("{\rtf1 Hello}", File.ReadAllText(File_GetDecompressedFilePath(strPacked)))
     End Sub
 
+    <Fact>
+    Public Sub SettingsSavedKeepTheirDefaultsForTheNextRun()
+        Dim strAppData As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+        For Each strOld As String In Directory.GetFiles(strAppData, "user.config", SearchOption.AllDirectories).Where(Function(f) f.Contains("GarroNia.Tests"))
+            File.Delete(strOld)
+        Next
+        Dim mySettingsRun As New GarroNia.My.MySettings()
+        ' Read as App_Start reads them, then saved as at the end of a run.
+        Dim strHome As String = mySettingsRun.URLHome
+        Dim intAutoSave As Integer = mySettingsRun.intAutoSaveTime
+        mySettingsRun.AppInitialConfig = 1
+        mySettingsRun.Save()
+        Dim strFile As String = Directory.GetFiles(strAppData, "user.config", SearchOption.AllDirectories).OrderBy(Function(f) File.GetLastWriteTime(f)).Last()
+        Dim xSettings = XDocument.Load(strFile).Descendants("setting").ToDictionary(Function(x) x.@name, Function(x) x.Value.Trim())
+        Assert.Equal("1", xSettings("AppInitialConfig"))
+        Assert.Equal(strHome, xSettings("URLHome"))
+        Assert.Equal(intAutoSave.ToString, xSettings("intAutoSaveTime"))
+    End Sub
+
 End Class
