@@ -25,6 +25,14 @@ Public Class DownloadsTests
                 Assert.Equal(100, .Progress)
                 Assert.Equal("Remove", .Controls.btnRemove.Text)
                 Assert.True(.Controls.btnOpen.Visible And .Controls.btnSave.Visible And Not .Controls.pbProgress.Visible)
+                .Controls.btnOpen.PerformClick()
+            End With
+            ' Open shows the file in the editor; its next save asks for a place of its own.
+            Assert.Equal(CInt(AppModes.Editor), AppInfo.Mode)
+            With Editor.Files(Editor.CurFileIndex)
+                Assert.Equal(3, .Cards.Length)
+                Assert.Equal("", .TargetFilePath)
+                .ChangedSinceLastSaving = False
             End With
             frmMainForm.App_ModeChange(AppModes.Welcome)
             Assert.Equal(Space(7) & "Demo deck", frmMainForm.lblRecentDownload0.Text)
