@@ -72,7 +72,7 @@ Public Class frmScreenKeyboard
             Case EditorScreenKeyboardControls.frmFilePropertiestxtAuthor : ctlTarget = frmFileProperties.txtAuthor
             Case EditorScreenKeyboardControls.frmFilePropertiestxtDescription : ctlTarget = frmFileProperties.txtDescription
             Case EditorScreenKeyboardControls.frmTagstxtNewTag : ctlTarget = frmTags.txtNewTag
-            Case EditorScreenKeyboardControls.frmCategoriestxtNewCat : ctlTarget = frmCategories.Controls.Find("txtNewCat", True)(0)
+            Case EditorScreenKeyboardControls.frmCategoriestxtNewCat : ctlTarget = frmCategories.txtNewCat
             Case EditorScreenKeyboardControls.frmSearchtxtboxKeyword : ctlTarget = frmSearchDocuments.txtboxKeyword
             Case Else
                 Beep()
