@@ -21,15 +21,13 @@ Public Class frmSettings
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
-        Dim strRevPolDates(9) As String
-
         My.Settings.WelcomeShowNews = chkWelcomeShowNews.Checked
         My.Settings.intAutoSaveTime = CInt(numAutoSaveTime.Value)
         For intLoop As Integer = 0 To 9
             Settings.RevisionPolicy(intLoop) = CInt(numRevisionPolicy(intLoop).Value)
-            strRevPolDates(intLoop) = Settings.RevisionPolicy(intLoop).ToString
         Next
-        My.Settings.RevisionPolicy = Join(strRevPolDates, ",")
+        ' App_Settings_Save writes the revision policy (and the rest of Settings) into My.Settings.
+        frmMain.App_Settings_Save()
 
         ' The news panel and the autosave countdown follow the new values at once.
         frmMain.Welcome_NewsBrowser_Refresh()
