@@ -54,8 +54,13 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub WordExportOfCardsOneToTwoHoldsTheirTitlesAndTextsInOrder()
+    Public Sub WordExportOfCardsOneToTwoHoldsTheirTitlesTextsAndPictureInOrder()
         NewFile("Alpha", "Beta", "Gamma")
+        Dim strPicture As String = Path.Combine(TestApp.UserDir, "picture.png")
+        Using bmp As New Drawing.Bitmap(20, 10)
+            bmp.Save(strPicture, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        frm.Editor_AddPicture(1, 1, strPicture)
         AppInfo.TrialRunning.Running = True
         Dim datStart As Date = Now.AddSeconds(-1)
         OnForm(Function(f) TypeOf f Is frmExportToWord, Sub(f As frmExportToWord)
@@ -67,8 +72,10 @@ Public Class ExportTests
 
         Dim fiDoc As FileInfo = New DirectoryInfo(strWordDir).GetFiles("*.rtf").OrderBy(Function(fi) fi.LastWriteTime).Last()
         Assert.True(fiDoc.LastWriteTime >= datStart)
-        Assert.Equal({"Alpha", "Alpha front", "Alpha", "Alpha back", "Beta", "Beta front", "Beta", "Beta back"}, TextLines(fiDoc.FullName))
+        ' Mono's reader shows the picture as one more line.
+        Assert.Equal({"Alpha", "Alpha front", "Alpha", "Alpha back", "Beta", "Beta front", "Beta", "Beta back", "I"}, TextLines(fiDoc.FullName))
         Assert.Contains("\paperw8391\paperh5953", File.ReadAllText(fiDoc.FullName)) 'A6: 148 x 105 mm
+        Assert.Matches("Beta back.*\\pict\\pngblip\\picw20\\pich10", File.ReadAllText(fiDoc.FullName).Replace(vbCrLf, ""))
     End Sub
 
     <Fact>

@@ -212,7 +212,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Friend Sub New(ByVal strFile As String)
             MyBase.New("")
-            Using img As Image = Image.FromFile(strFile), ms As New MemoryStream
+            Using fs As New FileStream(strFile, FileMode.Open, FileAccess.Read), img As Image = Image.FromStream(fs), ms As New MemoryStream
                 intPixelWidth = img.Width : intPixelHeight = img.Height
                 Width = img.Width * 72 / img.HorizontalResolution
                 Height = img.Height * 72 / img.VerticalResolution
