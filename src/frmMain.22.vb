@@ -59,7 +59,14 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub lblWebBrowserOffline_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblWebBrowserOffline.Click
-        ' Try again.
+        ' With news turned off, the settings open on their news tab; else try again.
+        If My.Settings.WelcomeShowNews = False Then
+            With frmSettings
+                .tbcTabs.SelectedIndex = 0
+                .ShowDialog()
+            End With
+            Exit Sub
+        End If
         Welcome_NewsBrowser_Refresh()
     End Sub
 
