@@ -159,9 +159,9 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Welcome links: the recent study files carry their path in Tag; "Open" has none and asks
-    ''' for a file.
+    ''' for a file, as has the study panel's "Click here" label.
     ''' </summary>
-    Private Sub lblStudyRecentFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblStudyOpenFile.Click, lblStudyRecentFile0.Click, lblStudyRecentFile1.Click, lblStudyRecentFile2.Click, lblStudyRecentFile3.Click, lblStudyRecentFile4.Click
+    Private Sub lblStudyRecentFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblStudyOpenFile.Click, lblFileLoad.Click, lblStudyRecentFile0.Click, lblStudyRecentFile1.Click, lblStudyRecentFile2.Click, lblStudyRecentFile3.Click, lblStudyRecentFile4.Click
 
         App_ModeChange(AppModes.Study, False)
         Editor_SelectAndOpenFile(CStr(CType(sender, Label).Tag))
