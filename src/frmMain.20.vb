@@ -35,6 +35,9 @@ Partial Public Class frmMain
                 ErrorHandler(1006, Err.Number, Err.Description, True, LocString.Error1006(AppInfo.LocalLang))
             End Try
             rtfboxContent.Modified = False
+            ' Undo takes back only the user's own edits, not the loading of the card.
+            txtboxTitle.ClearUndo()
+            rtfboxContent.ClearUndo()
 
             If intCardSide = CardSideEnum.Front Then
                 lblCardInfo.Text = LocString.lblCardFront(AppInfo.LocalLang).Replace("%index", Format(intCardIndex + 1, "0000"))

@@ -149,6 +149,22 @@ Public Class CardsTests
         frmMainForm.tsbtnNavTurn.PerformClick()
         Assert.Equal("back one", frmMainForm.rtfboxContent.Text)
         Assert.True(Editor.Files(Editor.CurFileIndex).ChangedSinceLastSaving)
+
+        ' Edit > Undo takes back the typing on the card shown, not what was typed on the card before.
+        frmMainForm.tbcCardTabs.SelectedIndex = CardPropertiesTabIndex.TEXT
+        Dim TypeAtEnd = Sub(ctlTyped As TextBoxBase, strTyped As String)
+                            ctlTyped.SelectionStart = ctlTyped.TextLength
+                            ctlTyped.SelectedText = strTyped
+                            ctlTyped.Focus()
+                        End Sub
+        TypeAtEnd(frmMainForm.txtboxTitle, "?")
+        TypeAtEnd(frmMainForm.rtfboxContent, "?")
+        frmMainForm.tsbtnNavNext.PerformClick()
+        TypeAtEnd(frmMainForm.txtboxTitle, "!")
+        frmMainForm.mnuUndo.PerformClick()
+        TypeAtEnd(frmMainForm.rtfboxContent, "!")
+        frmMainForm.mnuUndo.PerformClick()
+        Assert.Equal({"two", "front two"}, {frmMainForm.txtboxTitle.Text, frmMainForm.rtfboxContent.Text})
         LeaveEditor(frmMainForm)
     End Sub
 
