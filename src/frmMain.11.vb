@@ -287,6 +287,7 @@ Partial Public Class frmMain
             ' Now.Date keeps only the date part, so all drops on the same day get the same value.
             Editor.Files(intFileIndex).Cards(intCardIndex).FolderDroppingDate = Now.Date
             Editor.Files(intFileIndex).Cards(intCardIndex).IsDueToday = False
+            Editor.Files(intFileIndex).DateLastStudied = Now
 
             Editor_CardFile_ChangesMade(intFileIndex)
         End If
@@ -368,6 +369,7 @@ Partial Public Class frmMain
         ' FolderNo and this date are set even when the card was not found in its folder's
         ' pointers. Unlike the next-folder drop, IsDueToday is left unchanged.
         Editor.Files(intFileIndex).Cards(intCardIndex).FolderDroppingDate = Now.Date
+        Editor.Files(intFileIndex).DateLastStudied = Now
 
         Editor_CardFile_ChangesMade(intFileIndex)
 

@@ -55,7 +55,7 @@ Public Class StudyTests
     End Function
 
     <Fact>
-    Public Sub DropsMoveTheCardToTheEndOfTheFolderWithTodaysDate()
+    Public Sub DropsMoveTheCardToTheEndOfTheFolderWithTodaysDateAndMarkTheFileStudied()
         Dim frmMainForm As frmMain = TestApp.Start()
         Dim intFile As Integer = OpenIn(frmMainForm, AppModes.Study)
         With Editor.Files(intFile)
@@ -67,12 +67,15 @@ Public Class StudyTests
             Assert.Equal({intFirst, intSecond}, .Folders(1).CardPointer)
             Assert.Equal(1, .Cards(intFirst).FolderNo)
             Assert.Equal(Today, .Cards(intFirst).FolderDroppingDate)
+            Assert.Equal(Today, .DateLastStudied.Date)
 
+            .DateLastStudied = DateNever
             frmMainForm.Study_DropIntoFirstFolder(intFile, intFirst)
             Assert.Equal(intFirst, .Folders(0).CardPointer.Last())
             Assert.Equal({intSecond}, .Folders(1).CardPointer)
             Assert.Equal(0, .Cards(intFirst).FolderNo)
             Assert.Equal(Today, .Cards(intFirst).FolderDroppingDate)
+            Assert.Equal(Today, .DateLastStudied.Date)
         End With
     End Sub
 
