@@ -24,6 +24,15 @@ Public Class ExportTests
         Return intFile
     End Function
 
+    ' A 20 x 10 pixel picture file in the user folder.
+    Private Function NewPicture() As String
+        Dim strPicture As String = Path.Combine(TestApp.UserDir, "picture.png")
+        Using bmp As New Drawing.Bitmap(20, 10)
+            bmp.Save(strPicture, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Return strPicture
+    End Function
+
     ' Runs act once a shown form fits bolFits (modal dialogs and message boxes block the test).
     Private Function OnForm(ByVal bolFits As Func(Of Form, Boolean), ByVal act As Action(Of Form)) As Timer
         Dim tmr As New Timer With {.Interval = 50}
@@ -56,11 +65,7 @@ Public Class ExportTests
     <Fact>
     Public Sub WordExportOfCardsOneToTwoHoldsTheirTitlesTextsAndPictureInOrder()
         NewFile("Alpha", "Beta", "Gamma")
-        Dim strPicture As String = Path.Combine(TestApp.UserDir, "picture.png")
-        Using bmp As New Drawing.Bitmap(20, 10)
-            bmp.Save(strPicture, Drawing.Imaging.ImageFormat.Png)
-        End Using
-        frm.Editor_AddPicture(1, 1, strPicture)
+        frm.Editor_AddPicture(1, 1, NewPicture())
         AppInfo.TrialRunning.Running = True
         Dim datStart As Date = Now.AddSeconds(-1)
         OnForm(Function(f) TypeOf f Is frmExportToWord, Sub(f As frmExportToWord)
@@ -119,11 +124,7 @@ Public Class ExportTests
     <Fact>
     Public Sub HtmlExportWritesBothCardsAndThePicture()
         NewFile("Alpha", "Beta")
-        Dim strPicture As String = Path.Combine(TestApp.UserDir, "picture.png")
-        Using bmp As New Drawing.Bitmap(20, 10)
-            bmp.Save(strPicture, Drawing.Imaging.ImageFormat.Png)
-        End Using
-        frm.Editor_AddPicture(1, 0, strPicture)
+        frm.Editor_AddPicture(1, 0, NewPicture())
         Dim strOut As String = Path.Combine(TestApp.UserDir, "html")
         Directory.CreateDirectory(strOut)
         OnForm(Function(f) TypeOf f Is frmExportToHTML, Sub(f As frmExportToHTML)
