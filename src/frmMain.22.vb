@@ -59,15 +59,15 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub lblWebBrowserOffline_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblWebBrowserOffline.Click
-        ' With news turned off, the settings open on their news tab; else try again.
-        If My.Settings.WelcomeShowNews = False Then
+        ' With news turned on, try again; turned off, the settings open on their news tab.
+        If My.Settings.WelcomeShowNews Then
+            Welcome_NewsBrowser_Refresh()
+        Else
             With frmSettings
                 .tbcTabs.SelectedIndex = 0
                 .ShowDialog()
             End With
-            Exit Sub
         End If
-        Welcome_NewsBrowser_Refresh()
     End Sub
 
 End Class
