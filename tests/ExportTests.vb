@@ -24,11 +24,11 @@ Public Class ExportTests
         Return intFile
     End Function
 
-    ' A 20 x 10 pixel picture file in the user folder.
+    ' A 20 x 10 pixel JPEG in the user folder, whose resolution reads 0 here.
     Private Function NewPicture() As String
-        Dim strPicture As String = Path.Combine(TestApp.UserDir, "picture.png")
+        Dim strPicture As String = Path.Combine(TestApp.UserDir, "picture.jpg")
         Using bmp As New Drawing.Bitmap(20, 10)
-            bmp.Save(strPicture, Drawing.Imaging.ImageFormat.Png)
+            bmp.Save(strPicture, Drawing.Imaging.ImageFormat.Jpeg)
         End Using
         Return strPicture
     End Function

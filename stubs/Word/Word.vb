@@ -214,8 +214,9 @@ Namespace Microsoft.Office.Interop.Word
             MyBase.New("")
             Using fs As New FileStream(strFile, FileMode.Open, FileAccess.Read), img As Image = Image.FromStream(fs), ms As New MemoryStream
                 intPixelWidth = img.Width : intPixelHeight = img.Height
-                Width = img.Width * 72 / img.HorizontalResolution
-                Height = img.Height * 72 / img.VerticalResolution
+                ' A resolution that reads 0 is taken at the screen's 96 dpi.
+                Width = img.Width * 72 / If(img.HorizontalResolution > 0, img.HorizontalResolution, 96)
+                Height = img.Height * 72 / If(img.VerticalResolution > 0, img.VerticalResolution, 96)
                 img.Save(ms, Imaging.ImageFormat.Png)
                 bytPng = ms.ToArray()
             End Using
