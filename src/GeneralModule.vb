@@ -823,22 +823,27 @@ Module GeneralModule
         End If
 
         objFileStream = New IO.FileStream(strCompressedFilePath, IO.FileMode.Open, IO.FileAccess.Read)
-        objDecompressingStream = New GZipStream(objFileStream, CompressionMode.Decompress, False)
-        strTempFilePath = My.Computer.FileSystem.GetTempFileName()
-        ' FileMode.Create truncates the zero-byte file GetTempFileName already made.
-        objTargetFileStream = New IO.FileStream(strTempFilePath, IO.FileMode.Create, IO.FileAccess.Write)
+        objDecompressingStream = Nothing
+        objTargetFileStream = Nothing
+        strTempFilePath = ""
+        Try
+            objDecompressingStream = New GZipStream(objFileStream, CompressionMode.Decompress, False)
+            strTempFilePath = My.Computer.FileSystem.GetTempFileName()
+            ' FileMode.Create truncates the zero-byte file GetTempFileName already made.
+            objTargetFileStream = New IO.FileStream(strTempFilePath, IO.FileMode.Create, IO.FileAccess.Write)
 
-        Do
-            ' Read returns 0 only at the end of the data; shorter non-zero reads are written as
-            ' they come.
-            intCount = objDecompressingStream.Read(bytBuffer, 0, 4096)
-            If intCount = 0 Then Exit Do
-            objTargetFileStream.Write(bytBuffer, 0, intCount)
-        Loop
-
-        objFileStream.Close()
-        objDecompressingStream.Close()
-        objTargetFileStream.Close()
+            Do
+                ' Read returns 0 only at the end of the data; shorter non-zero reads are written as
+                ' they come.
+                intCount = objDecompressingStream.Read(bytBuffer, 0, 4096)
+                If intCount = 0 Then Exit Do
+                objTargetFileStream.Write(bytBuffer, 0, intCount)
+            Loop
+        Finally
+            objFileStream.Close()
+            If objDecompressingStream IsNot Nothing Then objDecompressingStream.Close()
+            If objTargetFileStream IsNot Nothing Then objTargetFileStream.Close()
+        End Try
         File_GetDecompressedFilePath = strTempFilePath
 
     End Function
@@ -854,21 +859,28 @@ Module GeneralModule
         Dim intCount As Integer
 
         objFileStream = New IO.FileStream(strDecompressedFilePath, IO.FileMode.Open, IO.FileAccess.Read)
-        objTargetFileStream = New IO.FileStream(strTargetFilePath, IO.FileMode.Create, IO.FileAccess.Write)
-        objCompressingStream = New GZipStream(objTargetFileStream, CompressionMode.Compress, False)
+        objTargetFileStream = Nothing
+        objCompressingStream = Nothing
+        Try
+            objTargetFileStream = New IO.FileStream(strTargetFilePath, IO.FileMode.Create, IO.FileAccess.Write)
+            objCompressingStream = New GZipStream(objTargetFileStream, CompressionMode.Compress, False)
 
-        Do
-            intCount = objFileStream.Read(bytBuffer, 0, 4096)
-            If intCount = 0 Then Exit Do
-            objCompressingStream.Write(bytBuffer, 0, intCount)
-        Loop
-
-        objFileStream.Close()
-        ' GZipStream writes its last block and the gzip trailer only when it is closed, so it must
-        ' be closed before the target stream. With leaveOpen False it also closes the target, so
-        ' the next Close has nothing left to do.
-        objCompressingStream.Close()
-        objTargetFileStream.Close()
+            Do
+                intCount = objFileStream.Read(bytBuffer, 0, 4096)
+                If intCount = 0 Then Exit Do
+                objCompressingStream.Write(bytBuffer, 0, intCount)
+            Loop
+        Finally
+            objFileStream.Close()
+            ' GZipStream writes its last block and the gzip trailer only when it is closed, so it must
+            ' be closed before the target stream. With leaveOpen False it also closes the target, so
+            ' the next Close has nothing left to do.
+            Try
+                If objCompressingStream IsNot Nothing Then objCompressingStream.Close()
+            Finally
+                If objTargetFileStream IsNot Nothing Then objTargetFileStream.Close()
+            End Try
+        End Try
 
     End Sub
 
