@@ -12,9 +12,9 @@ Public Class frmFileProperties
         Me.Close()
     End Sub
 
-    Private Sub frmFileProperties_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        ' Activated fires on every activation, so coming back from another window puts focus on
-        ' the title box again.
+    Private Sub frmFileProperties_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        ' Shown fires each time the dialog opens but not when it is activated again, so focus
+        ' starts on the title box and coming back from another window leaves it where it was.
         If Me.txtFileTitle.CanFocus = True Then Me.txtFileTitle.Focus()
     End Sub
 
