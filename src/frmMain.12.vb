@@ -270,13 +270,14 @@ Partial Public Class frmMain
                 intRepeatEveryXMonth = Val(Tasks.Task(intTaskIndex).RecOption(1))
                 dtNewDate = Tasks.Task(intTaskIndex).TaskDate
                 ' A task on the 10th with a target day of 15 stays in the same month; a task on
-                ' the 20th moves ahead by the interval. New Date throws if that day does not exist
-                ' in the target month.
-                If dtNewDate.Day < intInUnits Then
-                    dtNewDate = New Date(dtNewDate.Year, dtNewDate.Month, intInUnits)
+                ' the 20th moves ahead by the interval. A day past the end of the target month
+                ' falls on its last day.
+                If dtNewDate.Day < Math.Min(intInUnits, Date.DaysInMonth(dtNewDate.Year, dtNewDate.Month)) Then
+                    dtNewDate = New Date(dtNewDate.Year, dtNewDate.Month, Math.Min(intInUnits, Date.DaysInMonth(dtNewDate.Year, dtNewDate.Month)))
 
                 Else
-                    dtNewDate = New Date(dtNewDate.AddMonths(intRepeatEveryXMonth).Year, dtNewDate.AddMonths(intRepeatEveryXMonth).Month, intInUnits)
+                    dtNewDate = New Date(dtNewDate.AddMonths(intRepeatEveryXMonth).Year, dtNewDate.AddMonths(intRepeatEveryXMonth).Month, _
+                        Math.Min(intInUnits, Date.DaysInMonth(dtNewDate.AddMonths(intRepeatEveryXMonth).Year, dtNewDate.AddMonths(intRepeatEveryXMonth).Month)))
 
                 End If
 
@@ -286,7 +287,8 @@ Partial Public Class frmMain
                 ' stored day.
                 dtNewDate = New Date(Tasks.Task(intTaskIndex).TaskDate.Year, 1, 1)
                 dtNewDate = dtNewDate.AddYears(1)
-                dtNewDate = New Date(dtNewDate.Year, CInt(Tasks.Task(intTaskIndex).RecOption(1)) + 1, CInt(Tasks.Task(intTaskIndex).RecOption(0)))
+                dtNewDate = New Date(dtNewDate.Year, CInt(Tasks.Task(intTaskIndex).RecOption(1)) + 1, _
+                    Math.Min(CInt(Tasks.Task(intTaskIndex).RecOption(0)), Date.DaysInMonth(dtNewDate.Year, CInt(Tasks.Task(intTaskIndex).RecOption(1)) + 1)))
 
         End Select
 ' The weekly case jumps here once a day is found.

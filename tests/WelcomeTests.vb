@@ -97,6 +97,22 @@ Public Class WelcomeTests
         Assert.Equal(0, Tasks.Task(1).Progress)
         Assert.Equal(2, Tasks.Task(1).RecCount)
         Assert.Equal(2, frmMainForm.lvTasks.Items.Count)
+
+        ' Monthly on day 31 and yearly on February 29 fall on the last day of a shorter month.
+        Dim tskMonthly As TaskStruct = NewTask(#1/31/2026#, "monthly.spbox", 0)
+        tskMonthly.RecType = "c"
+        tskMonthly.RecOption = {"31", "1"}
+        Dim tskYearly As TaskStruct = NewTask(#2/29/2028#, "yearly.spbox", 0)
+        tskYearly.RecType = "d"
+        tskYearly.RecOption = {"29", "1"}
+        Dim tskDue() As TaskStruct = {tskMonthly, tskYearly}
+        Dim datNext() As Date = {#2/28/2026#, #2/28/2029#}
+        For i As Integer = 0 To 1
+            Tasks.Task = {tskDue(i)}
+            frmMainForm.Tasks_ListRefresh()
+            frmMainForm.lvTasks.Items(0).Checked = True
+            Assert.Equal(datNext(i), Tasks.Task(1).TaskDate)
+        Next
         frmMainForm.App_ModeChange(AppModes.Welcome)
         ReDim Tasks.Task(0)
     End Sub
