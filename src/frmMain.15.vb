@@ -155,6 +155,7 @@ Partial Public Class frmMain
 
             ' Boxes with due cards are shown bold and red. A new Font is made because the style of
             ' an existing Font cannot be changed.
+            Dim fntOldDue As Font = Manager.StatControls.lblStatDueCards(Dummy).Font
             If FileInfo.DueCardsInFolder(Dummy) = 0 Then
                 Manager.StatControls.lblStatDueCards(Dummy).Font = New Font(Manager.StatControls.lblStatDueCards(Dummy).Font.FontFamily, Manager.StatControls.lblStatDueCards(Dummy).Font.Size, FontStyle.Regular)
                 Manager.StatControls.lblStatDueCards(Dummy).ForeColor = Color.Black
@@ -162,6 +163,7 @@ Partial Public Class frmMain
                 Manager.StatControls.lblStatDueCards(Dummy).Font = New Font(Manager.StatControls.lblStatDueCards(Dummy).Font.FontFamily, Manager.StatControls.lblStatDueCards(Dummy).Font.Size, FontStyle.Bold)
                 Manager.StatControls.lblStatDueCards(Dummy).ForeColor = Color.Red
             End If
+            If Not fntOldDue Is pnlFileStatistics.Font Then fntOldDue.Dispose()
 
             Manager.StatControls.lblStatDueCards(Dummy).Visible = True
 
@@ -541,7 +543,7 @@ Partial Public Class frmMain
                 If Not strTargetFolderPath = strSourcePath Then
 
                     'Cannot copy folder into subfolder
-                    If strTargetFolderPath.Contains(strSourcePath) Then
+                    If (strTargetFolderPath & "\").Contains(strSourcePath & "\") Then
 
                         MsgBox(LocString.ManagerCannotCopyFolderTargetPartOfSourceDir(AppInfo.LocalLang), MsgBoxStyle.Critical)
 
@@ -589,7 +591,7 @@ Partial Public Class frmMain
                 End If
 
                 'Cannot move folder into subfolder
-                If strTargetFolderPath.Contains(strSourcePath) Then
+                If (strTargetFolderPath & "\").Contains(strSourcePath & "\") Then
 
                     MsgBox(LocString.ManagerCannotMoveFolderTargetPartOfSourceDir(AppInfo.LocalLang), MsgBoxStyle.Critical)
                     Return
