@@ -142,6 +142,7 @@ ReshowKeyboard:
                         ' Discards the empty file created above, so a rejected import leaves no
                         ' extra file open.
                         Editor_CloseFile(intFileIndex, True, False)
+                        App_StatusSet(False, String.Empty)
                         Exit Sub
                     End If
                 Case 1 'FileTitle
@@ -151,8 +152,11 @@ ReshowKeyboard:
                 Case 2 'FileDescription
                     ' The description stores its line breaks as the markers "<$Chr(13)>" and
                     ' "<$Chr(10)>", which are turned back into CR and LF here.
-                    Editor.Files(intFileIndex).Description = strFileParts(2).Replace("<$Chr(13)>", ControlChars.Cr).Replace("<$Chr(10)>", ControlChars.Lf)
+                    Editor.Files(intFileIndex).Description = strFileParts(2).TrimStart(ControlChars.Lf).Replace("<$Chr(13)>", ControlChars.Cr).Replace("<$Chr(10)>", ControlChars.Lf)
                 Case Else 'Card info is here:
+                    If n = strFileParts.Length - 1 AndAlso strFileParts(n).Replace(ControlChars.Lf, "") = String.Empty Then
+                        Continue For
+                    End If
                     Dim strLineItems() As String
                     ' The escaped marker is turned into a plain pilcrow before splitting, so both
                     ' forms act as field separators. Fields are 0 edition, 1 title, 2 front RTF, 3
@@ -493,9 +497,9 @@ getRID:
         'Now we randomly select a number and remove
         'it from the series:
 
+        Randomize()
         For j = 0 To CardsCount - 1
             ni = n.Length - 1
-            Randomize()
             ' Rnd is in [0, 1), so ntemp lies in 0..ni, a valid index into what is left of the
             ' pool.
             ntemp = Int((ni + 1) * Rnd())
@@ -607,11 +611,11 @@ getRID:
                 ' The decompressed temporary copy is deleted once it has been read.
                 My.Computer.FileSystem.DeleteFile(tmp)
             End If
-            Dim rtb As New RichTextBox
-            rtb.Rtf = rtfText
+            Using rtb As New RichTextBox
+                rtb.Rtf = rtfText
 
-            decompressedFontsizedRTF = rtb.Text
-            rtb.Dispose()
+                decompressedFontsizedRTF = rtb.Text
+            End Using
 
         Catch ex As Exception
 

@@ -147,25 +147,28 @@ Public Class ExportTests
     Public Sub ImportOfBoxFileGivesItsCards()
         NewFile("Alpha")
         Dim strBox As String = Path.Combine(TestApp.UserDir, "old.box")
-        File.WriteAllText(strBox, String.Join(vbCr, {"1.00", "Old file", "Line 1<$Chr(13)><$Chr(10)>Line 2", _
-            "1¶Sun¶{\rtf1 Sol}¶{\rtf1 Sonne}¶3¶¶¶20200115", _
-            "1¶Moon¶{\rtf1 Luna}¶{\rtf1 Mond}¶0¶¶¶"}), Text.Encoding.Default)
-        AppInfo.TrialRunning.Running = True
-        OnForm(Function(f) TypeOf f Is frmImport, Sub(f As frmImport)
-                                                      f.lstFiles.Items.Add(strBox)
-                                                      f.btnOK.PerformClick()
-                                                  End Sub)
-        frm.mnuImportSP1File.PerformClick()
+        ' CR and CR+LF line ends, each with a closing line break.
+        For Each strEnd As String In {vbCr, vbCrLf}
+            File.WriteAllText(strBox, String.Join(strEnd, {"1.00", "Old file", "Line 1<$Chr(13)><$Chr(10)>Line 2", _
+                "1¶Sun¶{\rtf1 Sol}¶{\rtf1 Sonne}¶3¶¶¶20200115", _
+                "1¶Moon¶{\rtf1 Luna}¶{\rtf1 Mond}¶0¶¶¶", ""}), Text.Encoding.Default)
+            AppInfo.TrialRunning.Running = True
+            OnForm(Function(f) TypeOf f Is frmImport, Sub(f As frmImport)
+                                                          f.lstFiles.Items.Add(strBox)
+                                                          f.btnOK.PerformClick()
+                                                      End Sub)
+            frm.mnuImportSP1File.PerformClick()
 
-        With Editor.Files(Editor.CurFileIndex)
-            Assert.Equal("Old file", .TargetFileName)
-            Assert.Equal("Line 1" & vbCrLf & "Line 2", .Description)
-            Assert.Equal({"Sun", "Moon"}, .Cards.Select(Function(c) c.Title))
-            Assert.Equal(3, .Cards(0).FolderNo)
-            Assert.Equal(#1/15/2020#, .Cards(0).FolderDroppingDate)
-        End With
-        frm.Editor_ViewCard(1, 1)
-        Assert.Equal("Mond", frm.rtfboxContent.Text.TrimEnd())
+            With Editor.Files(Editor.CurFileIndex)
+                Assert.Equal("Old file", .TargetFileName)
+                Assert.Equal("Line 1" & vbCrLf & "Line 2", .Description)
+                Assert.Equal({"Sun", "Moon"}, .Cards.Select(Function(c) c.Title))
+                Assert.Equal(3, .Cards(0).FolderNo)
+                Assert.Equal(#1/15/2020#, .Cards(0).FolderDroppingDate)
+            End With
+            frm.Editor_ViewCard(1, 1)
+            Assert.Equal("Mond", frm.rtfboxContent.Text.TrimEnd())
+        Next
     End Sub
 
     <Fact>
