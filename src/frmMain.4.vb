@@ -124,6 +124,7 @@ Partial Public Class frmMain
         Dim CharMapCode() As String
         Dim i, j As Integer
         Dim intCountCharMapCodes As Integer                                 '  A c t u a l  n u m b e r  o f  o m i t t e d  C h a r  M a p  C o d e s
+        Dim intCountMaps As Integer = -1
 
         arrFiles = My.Computer.FileSystem.GetFiles( _
             AppInfo.Paths.CharMapDir, FileIO.SearchOption.SearchTopLevelOnly, "*.charmap")
@@ -131,20 +132,22 @@ Partial Public Class frmMain
             Try
                 strFile = My.Computer.FileSystem.ReadAllText(arrFiles.Item(i))
             Catch exc As Exception
+                Continue For
             End Try
+            intCountMaps += 1
             ' Lines are split on carriage return only. With CRLF endings, every line after the
             ' first keeps a leading line feed, which ends up before the UTF code and not in the
             ' key combination.
             CharMapContent = strFile.Split(Chr(13))
-            ' CharMaps is resized to the file index on each pass, so afterwards it holds exactly
-            ' one entry per file, in GetFiles order. With no files it is left as it was.
-            ReDim Preserve GeneralModule.CharMaps(i)
+            ' CharMaps is resized to the count of files read on each pass, so afterwards it holds
+            ' one entry per readable file, in GetFiles order. With no files it is left as it was.
+            ReDim Preserve GeneralModule.CharMaps(intCountMaps)
             intCountCharMapCodes = -1                                       '  S t a r t  M a p  C o d e s  ( m u s t  n o t  n e c c e s s a r i l y  s t a r t   w i t h  U T F  C o d e  o f  1 )
             For j = 0 To CharMapContent.Length - 1                          '  R e a d  e v e r y  l i n e  i n  c h a r m a p  f i l e
                 Select Case j
                     Case 0
                         CharMapContent(j) = CharMapContent(j).Trim.Replace("name=", "")
-                        CharMaps(i).strMapName = CharMapContent(j)          '  S e t  n a m e  o f  M a p
+                        CharMaps(intCountMaps).strMapName = CharMapContent(j)          '  S e t  n a m e  o f  M a p
                     Case 1                                                  '  O m i t  (  s i z e  )  t o  k e e p  c h a r m a p  c o m p a t i b i l i t y  w i t h  S t u d y p r o f   1
                     Case Else
                         intCountCharMapCodes += 1                           '  I n c r e a s e  C h a r  M a p  C o d e
@@ -152,11 +155,11 @@ Partial Public Class frmMain
                             ' Only the first two comma-separated fields are used, so a key
                             ' combination containing a comma is cut at that comma.
                             CharMapCode = CharMapContent(j).Split(","c)
-                            ReDim Preserve CharMaps(i).Code(intCountCharMapCodes)
+                            ReDim Preserve CharMaps(intCountMaps).Code(intCountCharMapCodes)
                             ' The field before the comma must be an integer for CInt. The Try
                             ' above covers only the file read.
-                            CharMaps(i).Code(intCountCharMapCodes).intUTFCode = CInt(CharMapCode(0))    '  U T F  C o d e            sample: 25
-                            CharMaps(i).Code(intCountCharMapCodes).strKeyCombi = CharMapCode(1)         '  K e y  C o m b i n a t i o n    sample: "SHIFT A"
+                            CharMaps(intCountMaps).Code(intCountCharMapCodes).intUTFCode = CInt(CharMapCode(0))    '  U T F  C o d e            sample: 25
+                            CharMaps(intCountMaps).Code(intCountCharMapCodes).strKeyCombi = CharMapCode(1)         '  K e y  C o m b i n a t i o n    sample: "SHIFT A"
                         End If
                 End Select
             Next j
@@ -409,11 +412,14 @@ Partial Public Class frmMain
         App_StatusSet(False, GeneralModule.LocString.AppSavingTasks(GeneralModule.AppInfo.LocalLang))
 
         '  D e l e t e  o l d  t a s k s  f i l e
+        Dim strBackupPath As String = Tasks.FilePath + ".bak"
+        Dim blnBackedUp As Boolean = False
         If My.Computer.FileSystem.FileExists(Tasks.FilePath) Then
-            ' The old file is deleted before writing. If deletion fails, the save stops and the
-            ' existing file stays as it was.
+            ' The old file is moved aside before writing and restored if writing fails. If the
+            ' move fails, the save stops and the existing file stays as it was.
             Try
-                My.Computer.FileSystem.DeleteFile(Tasks.FilePath)
+                My.Computer.FileSystem.MoveFile(Tasks.FilePath, strBackupPath, True)
+                blnBackedUp = True
             Catch exc As Exception
                 GeneralModule.ErrorHandler(1026, Err().Number, Err().Description, True, New String() {"Tasks.FilePath=" + Tasks.FilePath})
                 Exit Sub
@@ -456,8 +462,21 @@ Partial Public Class frmMain
             My.Computer.FileSystem.WriteAllText(Tasks.FilePath, strContent, False)
         Catch exc As Exception
             GeneralModule.ErrorHandler(1027, Err().Number, Err().Description, True, New String() {"Tasks.FilePath=" + Tasks.FilePath})
+            If blnBackedUp Then
+                Try
+                    My.Computer.FileSystem.MoveFile(strBackupPath, Tasks.FilePath, True)
+                Catch exc2 As Exception
+                End Try
+            End If
             Exit Sub
         End Try
+
+        If blnBackedUp Then
+            Try
+                My.Computer.FileSystem.DeleteFile(strBackupPath)
+            Catch exc As Exception
+            End Try
+        End If
 
         App_StatusSet(False, "")
 
