@@ -201,18 +201,18 @@ Partial Public Class frmMain
 
         Dim intFileIndex As Integer = Math.Min(Settings.RecentFilesStudy.Length, 19)
 
-        If intFileIndex = -1 Then
-            ReDim Settings.RecentFilesStudy(0)
-        Else
-            ReDim Preserve Settings.RecentFilesStudy(intFileIndex)
-        End If
-
         If My.Computer.FileSystem.FileExists(strFileName) = False Then Exit Sub
 
         ' Only files lying directly in the download folder are excluded here, because the file's
         ' parent folder is what gets compared.
         If Folders_AreIdentical(AppInfo.Paths.DownloadDir, My.Computer.FileSystem.GetParentPath(strFileName)) Then
             Exit Sub
+        End If
+
+        If intFileIndex = -1 Then
+            ReDim Settings.RecentFilesStudy(0)
+        Else
+            ReDim Preserve Settings.RecentFilesStudy(intFileIndex)
         End If
 
         For intLoop = 0 To Settings.RecentFilesStudy.Length - 1 Step 1
