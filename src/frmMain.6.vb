@@ -159,6 +159,7 @@ Partial Public Class frmMain
         Dim strTargetFileName As String
         Dim intCardImageListLen As Integer
         Dim blnCancelled As Boolean = False
+        Dim blnCopied As Boolean = False
 
         Editor_SearchWindow_Close()
 
@@ -338,6 +339,7 @@ Partial Public Class frmMain
 
                 'Kopieren
                 My.Computer.FileSystem.CopyFile(strSourceFileName, strTargetFileName)
+                blnCopied = True
 
                 'Bildliste Anzeigen
                 Call Editor_ViewCard_LoadPictures(Editor.CurFileIndex, intCardIndex, CardSide, intTargetCurFileImageListIndex)
@@ -348,6 +350,25 @@ Partial Public Class frmMain
                     If Not .SelectedIndex = 1 Then .SelectedIndex = 1
                 End With
             Catch ex As Exception
+                'Listeneintrag entfernen, wenn die Datei nicht kopiert wurde
+                If Not blnCopied Then
+                    Select Case CardSide
+                        Case 0
+                            If intTargetCurFileImageListIndex = 0 Then
+                                Editor.Files(Editor.CurFileIndex).Cards(intCardIndex).FrontImageList(0).File = ""
+                                Editor.Files(Editor.CurFileIndex).Cards(intCardIndex).FrontImageList(0).Name = ""
+                            Else
+                                ReDim Preserve Editor.Files(Editor.CurFileIndex).Cards(intCardIndex).FrontImageList(intTargetCurFileImageListIndex - 1)
+                            End If
+                        Case 1
+                            If intTargetCurFileImageListIndex = 0 Then
+                                Editor.Files(Editor.CurFileIndex).Cards(intCardIndex).BackImageList(0).File = ""
+                                Editor.Files(Editor.CurFileIndex).Cards(intCardIndex).BackImageList(0).Name = ""
+                            Else
+                                ReDim Preserve Editor.Files(Editor.CurFileIndex).Cards(intCardIndex).BackImageList(intTargetCurFileImageListIndex - 1)
+                            End If
+                    End Select
+                End If
 
                 ' Failures from deleting, copying or loading the preview all end here. The source
                 ' and target names are passed along with error 1009.
@@ -358,7 +379,7 @@ Partial Public Class frmMain
 
 
             'Bilder sind soeben angefügt worden
-            Call Editor_CardFile_ChangesMade(Editor.CurFileIndex)
+            If blnCopied Then Call Editor_CardFile_ChangesMade(Editor.CurFileIndex)
         End If
 
         'Bildschirmtastatur wieder einblenden
