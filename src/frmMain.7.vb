@@ -335,8 +335,12 @@ Partial Public Class frmMain
         Editor_TabsRefresh()
 
         ' The previous file becomes current. When index 0 is closed, CurFileIndex is left as it
-        ' was, so it now points at the entry that moved into that slot.
-        If intFileIndex > 0 Then Editor.CurFileIndex = intFileIndex - 1
+        ' was unless it now lies past the last slot, in which case the last file becomes current.
+        If intFileIndex > 0 Then
+            Editor.CurFileIndex = intFileIndex - 1
+        ElseIf Editor.CurFileIndex > UBound(Editor.Files) Then
+            Editor.CurFileIndex = UBound(Editor.Files)
+        End If
         Editor_ViewCard(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         Editor_tscmbCards_Refresh()
     End Sub
@@ -366,7 +370,7 @@ Partial Public Class frmMain
                 Editor.Files(CurFileIndex).AutoSaveSeconds = My.Settings.intAutoSaveTime * 60
 
                 If Editor.Files(CurFileIndex).ChangedSinceLastSaving = True Then
-                    If MsgBox(My.Resources.MessageStrings.frmMain_AutoSave_Request, MsgBoxStyle.OkCancel Or MsgBoxStyle.SystemModal Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Ok Then
+                    If MsgBox(My.Resources.MessageStrings.frmMain_AutoSave_Request, MsgBoxStyle.OkCancel Or MsgBoxStyle.SystemModal Or MsgBoxStyle.Question) = MsgBoxResult.Ok Then
                         Editor_SaveCardFile(CurFileIndex, True)
                     End If
                 End If
