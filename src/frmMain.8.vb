@@ -195,8 +195,9 @@ Partial Public Class frmMain
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Return Then
             ' LostFocus runs first so the typed keyword is stored in Editor.SearchKeyword before
             ' the search form reads it.
+            Dim bolHasText As Boolean = Len(Trim(tstxtQuickSearch.Text)) > 0
             tstxtQuickSearch_LostFocus(sender, e)
-            tsbtnQuickSearch_Click(sender, e)
+            If bolHasText Then tsbtnQuickSearch_Click(sender, e)
         End If
     End Sub
 
@@ -282,7 +283,7 @@ Partial Public Class frmMain
             End If
         Next
 
-        If Not bolColorMatch Then intFontButtons(6).Checked = True
+        If Not bolColorMatch Then intFontButtons(6).Checked = True Else intFontButtons(6).Checked = False
 
         If rtfboxContent.SelectionAlignment = HorizontalAlignment.Center Then
             tsbtnAlignCenter.Checked = True
@@ -330,6 +331,7 @@ Partial Public Class frmMain
             rtfboxContent.SelectionFont = (New Font(fntTemp, fntStyle))
 
         Catch ex As Exception
+            tsbtnBold.Checked = Not tsbtnBold.Checked
         End Try
     End Sub
 
@@ -350,6 +352,7 @@ Partial Public Class frmMain
             rtfboxContent.SelectionFont = (New Font(fntTemp, fntStyle))
 
         Catch ex As Exception
+            tsbtnItalics.Checked = Not tsbtnItalics.Checked
         End Try
     End Sub
 
@@ -370,6 +373,7 @@ Partial Public Class frmMain
             rtfboxContent.SelectionFont = (New Font(fntTemp, fntStyle))
 
         Catch ex As Exception
+            tsbtnUnderline.Checked = Not tsbtnUnderline.Checked
         End Try
     End Sub
 
@@ -390,6 +394,7 @@ Partial Public Class frmMain
             rtfboxContent.SelectionFont = (New Font(fntTemp, fntStyle))
 
         Catch ex As Exception
+            tsbtnStrikThrough.Checked = Not tsbtnStrikThrough.Checked
         End Try
     End Sub
 
