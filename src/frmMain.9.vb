@@ -865,14 +865,17 @@ ExitPoint:
         ' index 0.
         Select Case intCardSide
             Case 0 'Front
+                If Editor.Files(intFileIndex).Cards(intCardIndex).FrontTableList Is Nothing Then Exit Sub
                 intItemIndex = Editor.Files(intFileIndex).Cards(intCardIndex) _
                 .FrontTableList.Length - 1
 
             Case 1 'Back
+                If Editor.Files(intFileIndex).Cards(intCardIndex).BackTableList Is Nothing Then Exit Sub
                 intItemIndex = Editor.Files(intFileIndex).Cards(intCardIndex) _
                 .BackTableList.Length - 1
 
         End Select
+        If intItemIndex < 0 Then Exit Sub
         Editor_ViewCard_ShowTable(intFileIndex, intCardIndex, intCardSide, intItemIndex)
     End Sub
 

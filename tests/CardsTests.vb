@@ -191,11 +191,15 @@ Public Class CardsTests
         LeaveEditor(frmMainForm)
     End Sub
 
-    ''' <summary>Answers the table dialog with intCols columns and OK.</summary>
+    ''' <summary>Answers the table dialog with intCols columns and OK, or with Cancel when intCols is 0.</summary>
     Private Function AnswerTableEdit(ByVal intCols As Integer) As Timer
         Dim tmrAnswer As New Timer With {.Interval = 200}
         AddHandler tmrAnswer.Tick, Sub()
                                        For Each frmEdit As frmTableEdit In Application.OpenForms.OfType(Of frmTableEdit).ToArray()
+                                           If intCols = 0 Then
+                                               frmEdit.Cancel_Button.PerformClick()
+                                               Continue For
+                                           End If
                                            frmEdit.numCols.Value = intCols
                                            frmEdit.OK_Button.PerformClick()
                                        Next
@@ -207,7 +211,13 @@ Public Class CardsTests
     <Fact>
     Public Sub TableAddedAndEditedKeepsItsColumns()
         Dim frmMainForm As frmMain = NewEditorFile()
-        Dim tmrAnswer As Timer = AnswerTableEdit(2)
+        ' Cancelled on a side with no tables yet, the card keeps none.
+        Dim tmrAnswer As Timer = AnswerTableEdit(0)
+        frmMainForm.tsbtnAddTable.PerformClick()
+        tmrAnswer.Dispose()
+        Assert.Null(Editor.Files(Editor.CurFileIndex).Cards(0).FrontTableList)
+
+        tmrAnswer = AnswerTableEdit(2)
         frmMainForm.tsbtnAddTable.PerformClick()
         tmrAnswer.Dispose()
         Assert.Equal(2, frmMainForm.Table.ColumnCount)
