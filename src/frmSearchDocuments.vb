@@ -31,6 +31,7 @@ Public Class frmSearchDocuments
             If AppInfo.Mode <> AppModes.Editor Then
                 Editor.ScreenKeyboard.IsVisible = False
                 frmScreenKeyboard.Close() 'hide screen keyboard, too
+                frmMain.tsbtnSearchDocuments.CheckState = Windows.Forms.CheckState.Unchecked
                 Exit Sub
             Else 'set focus to the last focused control, if ScreenkeyBoard visible
                 If frmMain.CanFocus Then frmMain.Focus()
@@ -281,6 +282,7 @@ Public Class frmSearchDocuments
         tslblStatus.Text = lvResults.Items.Count & Strings.Space(1) & My.Resources.MessageStrings.frmSearchDocuments_MatchesFound '" match(es) found."
         tsProgBar.Visible = False
         btnJumpTo.Enabled = lvResults.Items.Count > 0
+        srcRichTextBox.Dispose()
     End Sub
 
     Sub Search_Results_Clear()
