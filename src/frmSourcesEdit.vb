@@ -3,10 +3,13 @@ Imports System.Windows.Forms
 
 Public Class frmSourcesEdit
 
+    Private AuthorFocusDone As Boolean = False
+
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         If Entry_IsValid() Then
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Hide()
+            AuthorFocusDone = False
             frmMain.Focus()
         End If
     End Sub
@@ -35,15 +38,19 @@ Public Class frmSourcesEdit
     End Sub
 
     Private Sub frmSourcesEdit_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        ' Activated fires after Load and on every return to the dialog, so the author box ends up
-        ' with focus over the reference key focused in Load.
-        If Me.txtAuthor.CanFocus Then Me.txtAuthor.Focus()
+        ' Activated fires after Load and on every return to the dialog; the author box takes focus
+        ' only on the first activation after opening, over the reference key focused in Load.
+        If Not AuthorFocusDone Then
+            AuthorFocusDone = True
+            If Me.txtAuthor.CanFocus Then Me.txtAuthor.Focus()
+        End If
     End Sub
 
     Private Sub frmSourcesEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The keyboard opened by the button has no owner, so it would otherwise stay open after
         ' this dialog closes.
         If frmScreenKeyboard.Visible Then frmScreenKeyboard.Close()
+        AuthorFocusDone = False
     End Sub
 
     Private Sub frmSourcesEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
