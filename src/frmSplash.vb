@@ -7,6 +7,8 @@ Public Class frmSplash
   'basic elements of splash screen
   'apply basic program info to splash screen
 
+  Private Shared OriginalUICulture As System.Globalization.CultureInfo
+
   Private Sub frmSplash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     ' Must run first: LocString.LicensedTo is read further down in this handler.
     App_SetLocalStrings()
@@ -49,7 +51,7 @@ Public Class frmSplash
   Sub App_SetLocalStrings()
     ' EnglishName is lowercased so the match ignores case. Any culture whose English name contains
     ' "german" selects index 1; every other culture falls back to index 0.
-    Dim CurrentLanguage As String = LCase(System.Threading.Thread.CurrentThread.CurrentUICulture.EnglishName)
+    Dim CurrentLanguage As String = LCase(OriginalUICulture.EnglishName)
     If CurrentLanguage.Contains("german") Then
       AppInfo.LocalLang = 1
     Else
@@ -467,6 +469,7 @@ Public Class frmSplash
   Public Sub New()
 
     ' Dieser Aufruf ist für den Windows Form-Designer erforderlich.
+    If OriginalUICulture Is Nothing Then OriginalUICulture = System.Threading.Thread.CurrentThread.CurrentUICulture
     System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("en")
     InitializeComponent()
 
