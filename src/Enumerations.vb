@@ -51,7 +51,7 @@ Module Enumerations
     End Enum
     Enum TbcManageFilesTabs
         UserDirectory = 0
-        Notepad = 1
+        Downloads = 1
     End Enum
     Enum HelpEnum
         contents

@@ -213,8 +213,7 @@ Partial Public Class frmMain
         ' The mode change comes first, so the tab control is already showing when its page is
         ' selected.
         App_ModeChange(AppModes.Manager, False)
-        ' Page index 1 is the page this routine is meant to show.
-        tbcManageFiles.SelectedIndex = 1
+        tbcManageFiles.SelectedIndex = TbcManageFilesTabs.Downloads
     End Sub
 
     Private Sub Downloads_AddDownload(

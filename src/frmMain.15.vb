@@ -315,9 +315,9 @@ Partial Public Class frmMain
 
     Private Sub tbcManageFiles_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbcManageFiles.SelectedIndexChanged
 
-        If tbcManageFiles.SelectedIndex = TbcManageFilesTabs.Notepad Then
-            ' With Notepad as the last control, Manager_Rename returns at once, and Manager_Cut
-            ' and Manager_Copy clear any pending entries without storing new ones.
+        If tbcManageFiles.SelectedIndex = TbcManageFilesTabs.Downloads Then
+            ' With the downloads page as the last control, Manager_Rename returns at once, and
+            ' Manager_Cut and Manager_Copy clear any pending entries without storing new ones.
             Manager.LastControlSelected = ManagerControls.DownloadsTab
         End If
 
