@@ -128,7 +128,7 @@ Public Class frmSearchDocuments
                         Dim strCardTitle As String = Editor.Files(srcFileIndex).Cards(intCurrentCard).Title
                         ' String.Contains compares ordinally, so matching is case-sensitive. An
                         ' empty keyword would match every title.
-                        If strCardTitle.Contains(strKeyword) Then Search_Results_Add(srcFileIndex, intCurrentCard, 4)
+                        If strCardTitle.Contains(strKeyword) Then Search_Results_Add(srcFileIndex, intCurrentCard, ResultIndexEditorElements.TITLE)
                     End If
                     If lvSearchRange.Items(1).Checked Then '"Text"
                         Try
@@ -139,7 +139,7 @@ Public Class frmSearchDocuments
                                 ' screen, so only the visible text is searched and not the RTF
                                 ' markup. One box is reused for every card and side.
                                 srcRichTextBox.Rtf = strContent
-                                If srcRichTextBox.Text.Contains(strKeyword) Then Search_Results_Add(srcFileIndex, intCurrentCard, 0)
+                                If srcRichTextBox.Text.Contains(strKeyword) Then Search_Results_Add(srcFileIndex, intCurrentCard, ResultIndexEditorElements.TEXTFRONT)
                             End If
                         Catch myError As Exception
                         End Try
@@ -148,7 +148,7 @@ Public Class frmSearchDocuments
                             If My.Computer.FileSystem.FileExists(strSearchFile) Then
                                 strContent = My.Computer.FileSystem.ReadAllText(strSearchFile)
                                 srcRichTextBox.Rtf = strContent
-                                If srcRichTextBox.Text.Contains(strKeyword) Then Search_Results_Add(srcFileIndex, intCurrentCard, 1)
+                                If srcRichTextBox.Text.Contains(strKeyword) Then Search_Results_Add(srcFileIndex, intCurrentCard, ResultIndexEditorElements.TEXTBACK)
                             End If
                         Catch myError As Exception
                         End Try
@@ -160,7 +160,7 @@ Public Class frmSearchDocuments
                            Editor.Files(srcFileIndex).Cards(intCurrentCard).FrontImageList(0).File <> "" Then
                             For intCurItem As Integer = 0 To Editor.Files(srcFileIndex).Cards(intCurrentCard).FrontImageList.Length - 1
                                 If Editor.Files(srcFileIndex).Cards(intCurrentCard).FrontImageList(intCurItem).Name.Contains(strKeyword) Then
-                                    Search_Results_Add(srcFileIndex, intCurrentCard, 5, intCurItem)
+                                    Search_Results_Add(srcFileIndex, intCurrentCard, ResultIndexEditorElements.IMAGE_FRONT, intCurItem)
                                 End If
                             Next
                         End If
@@ -170,7 +170,7 @@ Public Class frmSearchDocuments
                            Editor.Files(srcFileIndex).Cards(intCurrentCard).BackImageList(0).File <> "" Then
                             For intCurItem As Integer = 0 To Editor.Files(srcFileIndex).Cards(intCurrentCard).BackImageList.Length - 1
                                 If Editor.Files(srcFileIndex).Cards(intCurrentCard).BackImageList(intCurItem).Name.Contains(strKeyword) Then
-                                    Search_Results_Add(srcFileIndex, intCurrentCard, 6, intCurItem)
+                                    Search_Results_Add(srcFileIndex, intCurrentCard, ResultIndexEditorElements.IMAGE_BACK, intCurItem)
                                 End If
                             Next
                         End If
@@ -183,9 +183,9 @@ Public Class frmSearchDocuments
                                 If Editor.Files(srcFileIndex).Cards(intCurrentCard).FrontAudioList(intCurItem).Name.Contains(strKeyword) Then
                                     ' Name is tested before Comment. Because of the ElseIf, an
                                     ' audio item yields at most one row even when both match.
-                                    Search_Results_Add(srcFileIndex, intCurrentCard, 7, intCurItem)
+                                    Search_Results_Add(srcFileIndex, intCurrentCard, ResultIndexEditorElements.AUDIO_FRONT, intCurItem)
                                 ElseIf Editor.Files(srcFileIndex).Cards(intCurrentCard).FrontAudioList(intCurItem).Comment.Contains(strKeyword) Then
-                                    Search_Results_Add(srcFileIndex, intCurrentCard, 7, intCurItem)
+                                    Search_Results_Add(srcFileIndex, intCurrentCard, ResultIndexEditorElements.AUDIO_FRONT, intCurItem)
                                 End If
                             Next
                         End If
@@ -194,9 +194,9 @@ Public Class frmSearchDocuments
                            Editor.Files(srcFileIndex).Cards(intCurrentCard).BackAudioList(0).File <> "" Then
                             For intCurItem As Integer = 0 To Editor.Files(srcFileIndex).Cards(intCurrentCard).BackAudioList.Length - 1
                                 If Editor.Files(srcFileIndex).Cards(intCurrentCard).BackAudioList(intCurItem).Name.Contains(strKeyword) Then
-                                    Search_Results_Add(srcFileIndex, intCurrentCard, 8, intCurItem)
+                                    Search_Results_Add(srcFileIndex, intCurrentCard, ResultIndexEditorElements.AUDIO_BACK, intCurItem)
                                 ElseIf Editor.Files(srcFileIndex).Cards(intCurrentCard).BackAudioList(intCurItem).Comment.Contains(strKeyword) Then
-                                    Search_Results_Add(srcFileIndex, intCurrentCard, 8, intCurItem)
+                                    Search_Results_Add(srcFileIndex, intCurrentCard, ResultIndexEditorElements.AUDIO_BACK, intCurItem)
                                 End If
                             Next
                         End If
@@ -212,7 +212,7 @@ Public Class frmSearchDocuments
                                         ' Every matching cell adds its own row, so one table can
                                         ' appear several times in the results.
                                         If Editor.Files(srcFileIndex).Cards(intCurrentCard).FrontTableList(intCurTable).CellContent(intRow, intCol).Contains(strKeyword) Then
-                                            Search_Results_Add(srcFileIndex, intCurrentCard, 9, intCurTable)
+                                            Search_Results_Add(srcFileIndex, intCurrentCard, ResultIndexEditorElements.TABLE_FRONT, intCurTable)
                                         End If
                                     Next
                                 Next
@@ -226,7 +226,7 @@ Public Class frmSearchDocuments
                                     For intCol As Integer = 0 To Editor.Files(srcFileIndex).Cards(intCurrentCard).BackTableList(intCurTable).CellContent.GetUpperBound(1)
                                         If Editor.Files(srcFileIndex).Cards(intCurrentCard).BackTableList(intCurTable).CellContent(intRow, intCol) Is Nothing Then Continue For
                                         If Editor.Files(srcFileIndex).Cards(intCurrentCard).BackTableList(intCurTable).CellContent(intRow, intCol).Contains(strKeyword) Then
-                                            Search_Results_Add(srcFileIndex, intCurrentCard, 10, intCurTable)
+                                            Search_Results_Add(srcFileIndex, intCurrentCard, ResultIndexEditorElements.TABLE_BACK, intCurTable)
                                         End If
                                     Next
                                 Next
@@ -245,7 +245,7 @@ Public Class frmSearchDocuments
                                     ' "abc;def" gives "abc".
                                     Dim strSourceName() As String = Editor.Files(srcFileIndex).Cards(intCurrentCard).ReferencesFront(intCurRef).Split(";"c)
                                     Dim strDisplayName As String = strSourceName(0)
-                                    Search_Results_Add(srcFileIndex, intCurrentCard, 11, intCurRef, strDisplayName)
+                                    Search_Results_Add(srcFileIndex, intCurrentCard, ResultIndexEditorElements.REFERENCE_FRONT, intCurRef, strDisplayName)
                                 End If
                             Next
                         End If
@@ -257,19 +257,19 @@ Public Class frmSearchDocuments
                                 If Editor.Files(srcFileIndex).Cards(intCurrentCard).ReferencesBack(intCurRef).Contains(strKeyword) Then
                                     Dim strSourceName() As String = Editor.Files(srcFileIndex).Cards(intCurrentCard).ReferencesBack(intCurRef).Split(";"c)
                                     Dim strDisplayName As String = strSourceName(0)
-                                    Search_Results_Add(srcFileIndex, intCurrentCard, 12, intCurRef, strDisplayName)
+                                    Search_Results_Add(srcFileIndex, intCurrentCard, ResultIndexEditorElements.REFERENCE_BACK, intCurRef, strDisplayName)
                                 End If
                             Next
                         End If
                     End If
                     If lvSearchRange.Items(6).Checked Then '"Categories"
-                        If Editor.Files(srcFileIndex).Cards(intCurrentCard).Category.Contains(strKeyword) Then Search_Results_Add(intCurFile, intCurrentCard, 2)
+                        If Editor.Files(srcFileIndex).Cards(intCurrentCard).Category.Contains(strKeyword) Then Search_Results_Add(intCurFile, intCurrentCard, ResultIndexEditorElements.CATEGORY)
                     End If
                     If lvSearchRange.Items(7).Checked Then '"Tags"
                         For intCurTag As Integer = 0 To Editor.Files(srcFileIndex).Cards(intCurrentCard).Tags.Length - 1
                             If Editor.Files(srcFileIndex).Cards(intCurrentCard).Tags(intCurTag) Is Nothing Then Continue For
                             ' Each matching tag adds its own row for the same card.
-                            If Editor.Files(srcFileIndex).Cards(intCurrentCard).Tags(intCurTag).Contains(strKeyword) Then Search_Results_Add(intCurFile, intCurrentCard, 3)
+                            If Editor.Files(srcFileIndex).Cards(intCurrentCard).Tags(intCurTag).Contains(strKeyword) Then Search_Results_Add(intCurFile, intCurrentCard, ResultIndexEditorElements.TAG)
                         Next
                     End If
                 Next
