@@ -105,7 +105,7 @@ Partial Public Class frmMain
         Editor_SaveCardSide(intCardIndex, intCardSide)
 
         'Wenn noch nicht aktiviert, Registerkarte "Bilder" aktivieren
-        tbcCardTabs.SelectedIndex = 1
+        tbcCardTabs.SelectedIndex = CardPropertiesTabIndex.IMAGES
 
         'Bildliste-Array erweitern
         Call Editor_AddPicture(Editor.Files(intFileIndex).CardIndex, Editor.Files(intFileIndex).CardSide)
@@ -347,7 +347,7 @@ Partial Public Class frmMain
                 'Bilder-Liste anzeigen
                 With tbcCardTabs
                     ' The pictures page is selected only if it is not already active.
-                    If Not .SelectedIndex = 1 Then .SelectedIndex = 1
+                    If Not .SelectedIndex = CardPropertiesTabIndex.IMAGES Then .SelectedIndex = CardPropertiesTabIndex.IMAGES
                 End With
             Catch ex As Exception
                 'Listeneintrag entfernen, wenn die Datei nicht kopiert wurde

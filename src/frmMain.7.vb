@@ -469,8 +469,8 @@ Partial Public Class frmMain
         CardIndex = Editor.Files(CurFileIndex).CardIndex
         CardSide = Editor.Files(CurFileIndex).CardSide
 
-        ' Tab 0 holds the card content. Formatting toolbars are enabled only there.
-        If tbcCardTabs.SelectedIndex = 0 Then
+        ' The text tab holds the card content. Formatting toolbars are enabled only there.
+        If tbcCardTabs.SelectedIndex = CardPropertiesTabIndex.TEXT Then
             If rtfboxContent.CanFocus Then rtfboxContent.Focus()
             Editor_FormatToolbars_Enabled(True)
         Else 'Not editing card content:

@@ -554,7 +554,7 @@ Partial Public Class frmMain
         ' The current side is stored before the tab switch and the audio is added for that same
         ' card and side.
         Editor_SaveCardSide(lngCardIndex, lngSide)
-        tbcCardTabs.SelectedIndex = 2
+        tbcCardTabs.SelectedIndex = CardPropertiesTabIndex.AUDIO
         Editor_AddAudio(lngFileIndex, lngCardIndex, lngSide)
     End Sub
 

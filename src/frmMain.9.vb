@@ -462,7 +462,7 @@ ExitPoint:
                         'was the last control in focus, enable 'undo', 'cut' and
                         'copy' menu items if they are applicable. Otherwise
                         'disable
-                        If Me.tbcCardTabs.SelectedIndex = 0 Then
+                        If Me.tbcCardTabs.SelectedIndex = CardPropertiesTabIndex.TEXT Then
                             Me.mnuUndo.Enabled = Me.rtfboxContent.CanUndo
 
                             'Always enable 'select all' menu since it does not
@@ -821,7 +821,7 @@ ExitPoint:
         Editor_SaveCardSide(intCardIndex, intCardSide)
 
         'Switch to tables tab and exit sub if free limitations are reached
-        Me.tbcCardTabs.SelectedIndex = 3
+        Me.tbcCardTabs.SelectedIndex = CardPropertiesTabIndex.TABLES
 
         ' The limit applies only to the free edition outside a running trial. A side counts as
         ' having no tables when its list is Nothing or slot 0 has an empty name, the slot
