@@ -25,7 +25,7 @@ Public Class frmImport
             ' Only .box files are offered.
             .Filter = My.Resources.MessageStrings.App_General_SP1Files & Space(1) & "(*.box)|*.box"
             .Multiselect = True
-            .InitialDirectory = FileDialogSettings(5).Path
+            .InitialDirectory = FileDialogSettings(DialogID.ImportFiles).Path
         End With
 
         If Me.OpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then

@@ -176,17 +176,17 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' FileDialogSettings needs at least six entries. Entries 2 and 3 start in the user's Pictures
-    ''' and Music folders, and the rest in the user base folder.
+    ''' FileDialogSettings needs at least six entries. The picture and audio dialogs start in the
+    ''' user's Pictures and Music folders, and the rest in the user base folder.
     ''' </summary>
     Public Sub App_FileDialogSettings_Load()
 
-        FileDialogSettings(0).Path = AppInfo.Paths.UserBaseDir
-        FileDialogSettings(1).Path = AppInfo.Paths.UserBaseDir
-        FileDialogSettings(2).Path = My.Computer.FileSystem.SpecialDirectories.MyPictures
-        FileDialogSettings(3).Path = My.Computer.FileSystem.SpecialDirectories.MyMusic
-        FileDialogSettings(4).Path = AppInfo.Paths.UserBaseDir
-        FileDialogSettings(5).Path = AppInfo.Paths.UserBaseDir
+        FileDialogSettings(DialogID.CardFiles).Path = AppInfo.Paths.UserBaseDir
+        FileDialogSettings(DialogID.SaveFiles).Path = AppInfo.Paths.UserBaseDir
+        FileDialogSettings(DialogID.ImageFiles).Path = My.Computer.FileSystem.SpecialDirectories.MyPictures
+        FileDialogSettings(DialogID.AudioFiles).Path = My.Computer.FileSystem.SpecialDirectories.MyMusic
+        FileDialogSettings(DialogID.TaskFiles).Path = AppInfo.Paths.UserBaseDir
+        FileDialogSettings(DialogID.ImportFiles).Path = AppInfo.Paths.UserBaseDir
 
     End Sub
 
