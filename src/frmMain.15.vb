@@ -18,7 +18,7 @@ Partial Public Class frmMain
     Public Sub Manager_LoadSelectedFileDetails(Optional ByVal bolReset As Boolean = False)
 
         Dim FileInfo As CardFileInfoStruct
-        Dim Dummy As Integer
+        Dim intFolder As Integer
 
         If lvFiles.SelectedItems.Count = 0 Or bolReset = True Then
             pnlFileStatistics.Visible = False
@@ -87,24 +87,24 @@ Partial Public Class frmMain
             ' set each time.
             ReDim Manager.StatControls.lblStatFolder(9)
 
-            For Dummy = 0 To 9
-                Manager.StatControls.lblStatFolder(Dummy) = New Label
+            For intFolder = 0 To 9
+                Manager.StatControls.lblStatFolder(intFolder) = New Label
             Next
 
         End If
 
         'Apply changes to the labels
-        For Dummy = 0 To 9
+        For intFolder = 0 To 9
 
-            Manager.StatControls.lblStatFolder(Dummy).Parent = pnlFileStatistics
-            Manager.StatControls.lblStatFolder(Dummy).AutoSize = False
-            Manager.StatControls.lblStatFolder(Dummy).Size = New Size(40, 20)
+            Manager.StatControls.lblStatFolder(intFolder).Parent = pnlFileStatistics
+            Manager.StatControls.lblStatFolder(intFolder).AutoSize = False
+            Manager.StatControls.lblStatFolder(intFolder).Size = New Size(40, 20)
             ' Columns start at x = 110, right of the 100 px legend labels placed at x = 5. Each
             ' step is 42 px, a 40 px label plus a 2 px gap, so box 10 (index 9) sits at x = 488.
-            Manager.StatControls.lblStatFolder(Dummy).Location = New Point(5 * 22 + (Dummy * 42), 5)
-            Manager.StatControls.lblStatFolder(Dummy).Text = (Dummy + 1).ToString
-            Manager.StatControls.lblStatFolder(Dummy).TextAlign = ContentAlignment.MiddleCenter
-            Manager.StatControls.lblStatFolder(Dummy).Visible = True
+            Manager.StatControls.lblStatFolder(intFolder).Location = New Point(5 * 22 + (intFolder * 42), 5)
+            Manager.StatControls.lblStatFolder(intFolder).Text = (intFolder + 1).ToString
+            Manager.StatControls.lblStatFolder(intFolder).TextAlign = ContentAlignment.MiddleCenter
+            Manager.StatControls.lblStatFolder(intFolder).Visible = True
 
         Next
 
@@ -113,23 +113,23 @@ Partial Public Class frmMain
 
             ReDim Manager.StatControls.lblStatCards(9)
 
-            For Dummy = 0 To 9
-                Manager.StatControls.lblStatCards(Dummy) = New Label
+            For intFolder = 0 To 9
+                Manager.StatControls.lblStatCards(intFolder) = New Label
             Next
 
         End If
 
         'Apply changes to the labels
-        For Dummy = 0 To 9
+        For intFolder = 0 To 9
 
-            Manager.StatControls.lblStatCards(Dummy).Parent = pnlFileStatistics
-            Manager.StatControls.lblStatCards(Dummy).AutoSize = False
-            Manager.StatControls.lblStatCards(Dummy).Size = New Size(40, 20)
+            Manager.StatControls.lblStatCards(intFolder).Parent = pnlFileStatistics
+            Manager.StatControls.lblStatCards(intFolder).AutoSize = False
+            Manager.StatControls.lblStatCards(intFolder).Size = New Size(40, 20)
             ' X is taken from the box-number labels, so those must be placed first.
-            Manager.StatControls.lblStatCards(Dummy).Location = New Point(Manager.StatControls.lblStatFolder(Dummy).Location.X, 30)
-            Manager.StatControls.lblStatCards(Dummy).Text = FileInfo.CardsInFolder(Dummy).ToString
-            Manager.StatControls.lblStatCards(Dummy).TextAlign = ContentAlignment.MiddleCenter
-            Manager.StatControls.lblStatCards(Dummy).Visible = True
+            Manager.StatControls.lblStatCards(intFolder).Location = New Point(Manager.StatControls.lblStatFolder(intFolder).Location.X, 30)
+            Manager.StatControls.lblStatCards(intFolder).Text = FileInfo.CardsInFolder(intFolder).ToString
+            Manager.StatControls.lblStatCards(intFolder).TextAlign = ContentAlignment.MiddleCenter
+            Manager.StatControls.lblStatCards(intFolder).Visible = True
 
         Next
 
@@ -137,35 +137,35 @@ Partial Public Class frmMain
 
             ReDim Manager.StatControls.lblStatDueCards(9)
 
-            For Dummy = 0 To 9
-                Manager.StatControls.lblStatDueCards(Dummy) = New Label
+            For intFolder = 0 To 9
+                Manager.StatControls.lblStatDueCards(intFolder) = New Label
             Next
 
         End If
 
         'Apply changes to the labels
-        For Dummy = 0 To 9
+        For intFolder = 0 To 9
 
-            Manager.StatControls.lblStatDueCards(Dummy).Parent = pnlFileStatistics
-            Manager.StatControls.lblStatDueCards(Dummy).AutoSize = False
-            Manager.StatControls.lblStatDueCards(Dummy).Size = New Size(40, 20)
-            Manager.StatControls.lblStatDueCards(Dummy).Location = New Point(Manager.StatControls.lblStatFolder(Dummy).Location.X, 55)
-            Manager.StatControls.lblStatDueCards(Dummy).Text = FileInfo.DueCardsInFolder(Dummy).ToString
-            Manager.StatControls.lblStatDueCards(Dummy).TextAlign = ContentAlignment.MiddleCenter
+            Manager.StatControls.lblStatDueCards(intFolder).Parent = pnlFileStatistics
+            Manager.StatControls.lblStatDueCards(intFolder).AutoSize = False
+            Manager.StatControls.lblStatDueCards(intFolder).Size = New Size(40, 20)
+            Manager.StatControls.lblStatDueCards(intFolder).Location = New Point(Manager.StatControls.lblStatFolder(intFolder).Location.X, 55)
+            Manager.StatControls.lblStatDueCards(intFolder).Text = FileInfo.DueCardsInFolder(intFolder).ToString
+            Manager.StatControls.lblStatDueCards(intFolder).TextAlign = ContentAlignment.MiddleCenter
 
             ' Boxes with due cards are shown bold and red. A new Font is made because the style of
             ' an existing Font cannot be changed.
-            Dim fntOldDue As Font = Manager.StatControls.lblStatDueCards(Dummy).Font
-            If FileInfo.DueCardsInFolder(Dummy) = 0 Then
-                Manager.StatControls.lblStatDueCards(Dummy).Font = New Font(Manager.StatControls.lblStatDueCards(Dummy).Font.FontFamily, Manager.StatControls.lblStatDueCards(Dummy).Font.Size, FontStyle.Regular)
-                Manager.StatControls.lblStatDueCards(Dummy).ForeColor = Color.Black
+            Dim fntOldDue As Font = Manager.StatControls.lblStatDueCards(intFolder).Font
+            If FileInfo.DueCardsInFolder(intFolder) = 0 Then
+                Manager.StatControls.lblStatDueCards(intFolder).Font = New Font(Manager.StatControls.lblStatDueCards(intFolder).Font.FontFamily, Manager.StatControls.lblStatDueCards(intFolder).Font.Size, FontStyle.Regular)
+                Manager.StatControls.lblStatDueCards(intFolder).ForeColor = Color.Black
             Else
-                Manager.StatControls.lblStatDueCards(Dummy).Font = New Font(Manager.StatControls.lblStatDueCards(Dummy).Font.FontFamily, Manager.StatControls.lblStatDueCards(Dummy).Font.Size, FontStyle.Bold)
-                Manager.StatControls.lblStatDueCards(Dummy).ForeColor = Color.Red
+                Manager.StatControls.lblStatDueCards(intFolder).Font = New Font(Manager.StatControls.lblStatDueCards(intFolder).Font.FontFamily, Manager.StatControls.lblStatDueCards(intFolder).Font.Size, FontStyle.Bold)
+                Manager.StatControls.lblStatDueCards(intFolder).ForeColor = Color.Red
             End If
             If Not fntOldDue Is pnlFileStatistics.Font Then fntOldDue.Dispose()
 
-            Manager.StatControls.lblStatDueCards(Dummy).Visible = True
+            Manager.StatControls.lblStatDueCards(intFolder).Visible = True
 
         Next
 
@@ -173,8 +173,8 @@ Partial Public Class frmMain
 
             ReDim Manager.StatControls.picStatColCount(9)
 
-            For Dummy = 0 To 9
-                Manager.StatControls.picStatColCount(Dummy) = New PictureBox
+            For intFolder = 0 To 9
+                Manager.StatControls.picStatColCount(intFolder) = New PictureBox
             Next
 
         End If
@@ -182,7 +182,7 @@ Partial Public Class frmMain
         Dim intBarHeight As Integer
         Dim intGroundFloor As Integer
 
-        For Dummy = 0 To 9
+        For intFolder = 0 To 9
 
             'Initialize value
             If FileInfo.CardsCount = 0 Then
@@ -193,19 +193,19 @@ Partial Public Class frmMain
                 ' The height in pixels is the box's percentage of all cards, from 0 to 100. The /
                 ' operator gives a Double and CInt rounds half to even, so 25 of 200 cards is 12.5
                 ' and is drawn 12 px high. Math.Max keeps a negative result at zero.
-                intBarHeight = Math.Max(CInt((FileInfo.CardsInFolder(Dummy) / FileInfo.CardsCount) * 100), 0)
+                intBarHeight = Math.Max(CInt((FileInfo.CardsInFolder(intFolder) / FileInfo.CardsCount) * 100), 0)
             End If
             ' Bars grow upward from y = 180. A full 100 px bar reaches y = 80, below the due-cards
             ' row, which ends at y = 75.
             intGroundFloor = 180
 
-            Manager.StatControls.picStatColCount(Dummy).Parent = pnlFileStatistics
-            Manager.StatControls.picStatColCount(Dummy).Size = New Size(20, intBarHeight)
+            Manager.StatControls.picStatColCount(intFolder).Parent = pnlFileStatistics
+            Manager.StatControls.picStatColCount(intFolder).Size = New Size(20, intBarHeight)
             ' The +10 offset centres the 20 px bar in the 40 px column.
-            Manager.StatControls.picStatColCount(Dummy).Location = New Point(Manager.StatControls.lblStatFolder(Dummy).Location.X + 10, intGroundFloor - intBarHeight)
-            Manager.StatControls.picStatColCount(Dummy).BackColor = Color.Green
-            Manager.StatControls.picStatColCount(Dummy).BorderStyle = BorderStyle.FixedSingle
-            Manager.StatControls.picStatColCount(Dummy).Visible = True
+            Manager.StatControls.picStatColCount(intFolder).Location = New Point(Manager.StatControls.lblStatFolder(intFolder).Location.X + 10, intGroundFloor - intBarHeight)
+            Manager.StatControls.picStatColCount(intFolder).BackColor = Color.Green
+            Manager.StatControls.picStatColCount(intFolder).BorderStyle = BorderStyle.FixedSingle
+            Manager.StatControls.picStatColCount(intFolder).Visible = True
 
         Next
 
@@ -213,8 +213,8 @@ Partial Public Class frmMain
 
             ReDim Manager.StatControls.picStatColDue(9)
 
-            For Dummy = 0 To 9
-                Manager.StatControls.picStatColDue(Dummy) = New PictureBox
+            For intFolder = 0 To 9
+                Manager.StatControls.picStatColDue(intFolder) = New PictureBox
             Next
 
         End If
@@ -222,29 +222,29 @@ Partial Public Class frmMain
         Dim intDueCardsBarHeight As Integer
         Dim intDueCardsGroundFloor As Integer
 
-        For Dummy = 0 To 9
+        For intFolder = 0 To 9
 
             ' An empty box gets no red bar, which also avoids dividing by zero.
-            If FileInfo.CardsInFolder(Dummy) = 0 Then
+            If FileInfo.CardsInFolder(intFolder) = 0 Then
                 intDueCardsBarHeight = 0
             Else
                 ' The red bar is a share of this box's green bar, so the green heights must be set
                 ' first. Example: 40 of 200 cards in the box gives a 20 px green bar, and 10 of
                 ' them due gives 10 / 40 * 20 = 5 px.
-                intDueCardsBarHeight = CInt((FileInfo.DueCardsInFolder(Dummy) / FileInfo.CardsInFolder(Dummy)) * Manager.StatControls.picStatColCount(Dummy).Height)
+                intDueCardsBarHeight = CInt((FileInfo.DueCardsInFolder(intFolder) / FileInfo.CardsInFolder(intFolder)) * Manager.StatControls.picStatColCount(intFolder).Height)
             End If
 
             intDueCardsGroundFloor = 180
 
-            Manager.StatControls.picStatColDue(Dummy).Parent = pnlFileStatistics
-            Manager.StatControls.picStatColDue(Dummy).Size = New Size(20, intDueCardsBarHeight)
-            Manager.StatControls.picStatColDue(Dummy).Location = New Point(Manager.StatControls.lblStatFolder(Dummy).Location.X + 10, intDueCardsGroundFloor - intDueCardsBarHeight)
-            Manager.StatControls.picStatColDue(Dummy).BackColor = Color.Red
+            Manager.StatControls.picStatColDue(intFolder).Parent = pnlFileStatistics
+            Manager.StatControls.picStatColDue(intFolder).Size = New Size(20, intDueCardsBarHeight)
+            Manager.StatControls.picStatColDue(intFolder).Location = New Point(Manager.StatControls.lblStatFolder(intFolder).Location.X + 10, intDueCardsGroundFloor - intDueCardsBarHeight)
+            Manager.StatControls.picStatColDue(intFolder).BackColor = Color.Red
             ' Both bars share the same X and bottom edge, so bringing the red bar forward draws
             ' the due part over the lower end of the green bar.
-            Manager.StatControls.picStatColDue(Dummy).BringToFront()
-            Manager.StatControls.picStatColDue(Dummy).BorderStyle = BorderStyle.FixedSingle
-            Manager.StatControls.picStatColDue(Dummy).Visible = True
+            Manager.StatControls.picStatColDue(intFolder).BringToFront()
+            Manager.StatControls.picStatColDue(intFolder).BorderStyle = BorderStyle.FixedSingle
+            Manager.StatControls.picStatColDue(intFolder).Visible = True
 
         Next
 
@@ -358,7 +358,7 @@ Partial Public Class frmMain
     ''' </summary>
     Public Sub Manager_Cut()
 
-        Dim Dummy As Integer
+        Dim intItem As Integer
 
         ' All four pending fields are cleared first, so only one cut or copy is ever pending.
         Manager.LastFolderCopy = ""
@@ -376,9 +376,9 @@ Partial Public Class frmMain
 
                 If lvFiles.SelectedItems.Count > 0 Then
                     ReDim Manager.LastFileCut(lvFiles.SelectedItems.Count - 1)
-                    For Dummy = 0 To lvFiles.SelectedItems.Count - 1
+                    For intItem = 0 To lvFiles.SelectedItems.Count - 1
 
-                        Manager.LastFileCut(Dummy) = My.Computer.FileSystem.CombinePath(Manager.RecentFolder, lvFiles.SelectedItems(Dummy).Text)
+                        Manager.LastFileCut(intItem) = My.Computer.FileSystem.CombinePath(Manager.RecentFolder, lvFiles.SelectedItems(intItem).Text)
 
                     Next
 
@@ -635,7 +635,7 @@ Partial Public Class frmMain
     ''' </summary>
     Public Sub Manager_Copy()
 
-        Dim Dummy As Integer
+        Dim intItem As Integer
 
         Manager.LastFolderCopy = ""
         Manager.LastFolderCut = ""
@@ -651,9 +651,9 @@ Partial Public Class frmMain
 
                 If lvFiles.SelectedItems.Count > 0 Then
                     ReDim Manager.LastFileCopy(lvFiles.SelectedItems.Count - 1)
-                    For Dummy = 0 To lvFiles.SelectedItems.Count - 1
+                    For intItem = 0 To lvFiles.SelectedItems.Count - 1
 
-                        Manager.LastFileCopy(Dummy) = My.Computer.FileSystem.CombinePath(Manager.RecentFolder, lvFiles.SelectedItems(Dummy).Text)
+                        Manager.LastFileCopy(intItem) = My.Computer.FileSystem.CombinePath(Manager.RecentFolder, lvFiles.SelectedItems(intItem).Text)
 
                     Next
 
