@@ -27,7 +27,7 @@ Partial Public Class frmMain
         Dim lngCardIndex As Int32 = Editor.Files(lngFileIndex).CardIndex
         Dim lngFolderIndex As Int32 = Editor.Files(lngFileIndex).Cards(lngCardIndex).FolderNo
 
-        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, CInt(Editor.Files(Editor.CurFileIndex).CardSide))
+        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         Select Case AppInfo.Mode
             Case AppModes.Editor
                 ' Presentation mode moves to the neighbouring deck index and always opens the
@@ -47,7 +47,7 @@ Partial Public Class frmMain
         Dim lngCardIndex As Int32 = Editor.Files(lngFileIndex).CardIndex
         Dim lngFolderIndex As Int32 = Editor.Files(lngFileIndex).Cards(lngCardIndex).FolderNo
 
-        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, CInt(Editor.Files(Editor.CurFileIndex).CardSide))
+        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         Select Case AppInfo.Mode
             Case AppModes.Editor
                 Editor_ViewCard(Editor.Files(lngFileIndex).CardIndex + 1, 0)
@@ -62,14 +62,14 @@ Partial Public Class frmMain
         Dim lngCardSide As Int32
         ' The other side is chosen before saving, since saving uses the side currently shown.
         If Editor.Files(Editor.CurFileIndex).CardSide = CardSideEnum.Front Then lngCardSide = CardSideEnum.Back Else lngCardSide = CardSideEnum.Front
-        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, CInt(Editor.Files(Editor.CurFileIndex).CardSide))
+        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         Editor_ViewCard(Editor.Files(Editor.CurFileIndex).CardIndex, lngCardSide)
     End Sub
 #End Region
 
 #Region " Editor Add and Delete Card Items "
     Private Sub mnuNewCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewCard.Click
-        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, CInt(Editor.Files(Editor.CurFileIndex).CardSide))
+        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         ' Passing Cards.Length adds the card at the end; after a successful add, Length - 1 is
         ' that new card.
         If Editor_AddNewCard(Editor.Files(Editor.CurFileIndex).Cards.Length) Then
@@ -81,7 +81,7 @@ Partial Public Class frmMain
     Private Sub mnuDeleteCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDeleteCard.Click
         Dim lngFileIndex As Int32 = Editor.CurFileIndex
         Dim lngCardIndex As Int32 = Editor.Files(lngFileIndex).CardIndex
-        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, CInt(Editor.Files(Editor.CurFileIndex).CardSide))
+        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         Editor_CardDelete(lngFileIndex, lngCardIndex)
     End Sub
 
@@ -170,12 +170,12 @@ Partial Public Class frmMain
 
 #Region " Editor Card Manager "
     Private Sub mnuCardManager_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCardManager.Click
-        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, CInt(Editor.Files(Editor.CurFileIndex).CardSide))
+        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         Editor_Manager_Show()
     End Sub
 
     Private Sub mnuCardSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCardSearch.Click
-        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, CInt(Editor.Files(Editor.CurFileIndex).CardSide))
+        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         Editor_SearchDocuments()
     End Sub
 #End Region
@@ -211,7 +211,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub tsbtnQuickSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnQuickSearch.Click
-        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, CInt(Editor.Files(Editor.CurFileIndex).CardSide))
+        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         If Len(Trim(tstxtQuickSearch.Text)) > 0 Then
             frmSearchDocuments.Tag = Editor.SearchKeyword
             frmSearchDocuments.Show()
@@ -236,7 +236,7 @@ Partial Public Class frmMain
 
     Private Sub tsbtnGoTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnGoTo.Click
         Dim lngCardIndex As Int32 = tscmbCards.SelectedIndex
-        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, CInt(Editor.Files(Editor.CurFileIndex).CardSide))
+        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         Editor_ViewCard(lngCardIndex, 0)
     End Sub
 #End Region
@@ -489,7 +489,7 @@ Partial Public Class frmMain
 
 #Region " Search Documents Tool Bar Button and Online Archive Label "
     Private Sub tsbtnSearchDocuments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnSearchDocuments.Click
-        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, CInt(Editor.Files(Editor.CurFileIndex).CardSide))
+        Editor_SaveCardSide(Editor.Files(Editor.CurFileIndex).CardIndex, Editor.Files(Editor.CurFileIndex).CardSide)
         Editor_SearchDocuments()
     End Sub
 
