@@ -55,7 +55,7 @@ Module Enumerations
     End Enum
     Enum HelpEnum
         contents
-        fq2Qs
+        faq
         pro
     End Enum
     ''' <summary>

@@ -262,7 +262,7 @@ ReshowKeyboard:
     End Sub
 
     Public Sub Welcome_Help_ShowFAQ()
-        App_HelpStart(HelpEnum.fq2Qs)
+        App_HelpStart(HelpEnum.faq)
     End Sub
 
     Public Sub Welcome_Help_ShowFAQPro()
