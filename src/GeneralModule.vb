@@ -805,8 +805,6 @@ Module GeneralModule
     ''' </summary>
     Public Function File_GetDecompressedFilePath(ByVal strCompressedFilePath As String) As String
 
-        Dim objFileStream, objTargetFileStream As IO.FileStream
-        Dim objDecompressingStream As GZipStream
         ' VB array bounds are inclusive, so this buffer has 4097 bytes; reads use only the first
         ' 4096.
         Dim bytBuffer(4096) As Byte
@@ -822,28 +820,22 @@ Module GeneralModule
             Exit Function
         End If
 
-        objFileStream = New IO.FileStream(strCompressedFilePath, IO.FileMode.Open, IO.FileAccess.Read)
-        objDecompressingStream = Nothing
-        objTargetFileStream = Nothing
-        strTempFilePath = ""
-        Try
-            objDecompressingStream = New GZipStream(objFileStream, CompressionMode.Decompress, False)
+        ' Using closes the streams on every path, the target first.
+        Using objFileStream As New IO.FileStream(strCompressedFilePath, IO.FileMode.Open, IO.FileAccess.Read), _
+              objDecompressingStream As New GZipStream(objFileStream, CompressionMode.Decompress, False)
             strTempFilePath = My.Computer.FileSystem.GetTempFileName()
             ' FileMode.Create truncates the zero-byte file GetTempFileName already made.
-            objTargetFileStream = New IO.FileStream(strTempFilePath, IO.FileMode.Create, IO.FileAccess.Write)
+            Using objTargetFileStream As New IO.FileStream(strTempFilePath, IO.FileMode.Create, IO.FileAccess.Write)
 
-            Do
-                ' Read returns 0 only at the end of the data; shorter non-zero reads are written as
-                ' they come.
-                intCount = objDecompressingStream.Read(bytBuffer, 0, 4096)
-                If intCount = 0 Then Exit Do
-                objTargetFileStream.Write(bytBuffer, 0, intCount)
-            Loop
-        Finally
-            objFileStream.Close()
-            If objDecompressingStream IsNot Nothing Then objDecompressingStream.Close()
-            If objTargetFileStream IsNot Nothing Then objTargetFileStream.Close()
-        End Try
+                Do
+                    ' Read returns 0 only at the end of the data; shorter non-zero reads are
+                    ' written as they come.
+                    intCount = objDecompressingStream.Read(bytBuffer, 0, 4096)
+                    If intCount = 0 Then Exit Do
+                    objTargetFileStream.Write(bytBuffer, 0, intCount)
+                Loop
+            End Using
+        End Using
         File_GetDecompressedFilePath = strTempFilePath
 
     End Function
@@ -853,34 +845,22 @@ Module GeneralModule
     ''' </summary>
     Public Sub File_GetCompressedFilePath(ByVal strDecompressedFilePath As String, ByVal strTargetFilePath As String)
 
-        Dim objFileStream, objTargetFileStream As IO.FileStream
-        Dim objCompressingStream As GZipStream
         Dim bytBuffer(4096) As Byte
         Dim intCount As Integer
 
-        objFileStream = New IO.FileStream(strDecompressedFilePath, IO.FileMode.Open, IO.FileAccess.Read)
-        objTargetFileStream = Nothing
-        objCompressingStream = Nothing
-        Try
-            objTargetFileStream = New IO.FileStream(strTargetFilePath, IO.FileMode.Create, IO.FileAccess.Write)
-            objCompressingStream = New GZipStream(objTargetFileStream, CompressionMode.Compress, False)
+        ' GZipStream writes its last block and the gzip trailer only when it is closed, so it must
+        ' be closed before the target stream. Using closes in reverse order, the compressing stream
+        ' first, and on every path. With leaveOpen False it also closes the target.
+        Using objFileStream As New IO.FileStream(strDecompressedFilePath, IO.FileMode.Open, IO.FileAccess.Read), _
+              objTargetFileStream As New IO.FileStream(strTargetFilePath, IO.FileMode.Create, IO.FileAccess.Write), _
+              objCompressingStream As New GZipStream(objTargetFileStream, CompressionMode.Compress, False)
 
             Do
                 intCount = objFileStream.Read(bytBuffer, 0, 4096)
                 If intCount = 0 Then Exit Do
                 objCompressingStream.Write(bytBuffer, 0, intCount)
             Loop
-        Finally
-            objFileStream.Close()
-            ' GZipStream writes its last block and the gzip trailer only when it is closed, so it must
-            ' be closed before the target stream. With leaveOpen False it also closes the target, so
-            ' the next Close has nothing left to do.
-            Try
-                If objCompressingStream IsNot Nothing Then objCompressingStream.Close()
-            Finally
-                If objTargetFileStream IsNot Nothing Then objTargetFileStream.Close()
-            End Try
-        End Try
+        End Using
 
     End Sub
 
