@@ -272,14 +272,10 @@ Partial Public Class frmMain
                 ' A task on the 10th with a target day of 15 stays in the same month; a task on
                 ' the 20th moves ahead by the interval. A day past the end of the target month
                 ' falls on its last day.
-                If dtNewDate.Day < Math.Min(intInUnits, Date.DaysInMonth(dtNewDate.Year, dtNewDate.Month)) Then
-                    dtNewDate = New Date(dtNewDate.Year, dtNewDate.Month, Math.Min(intInUnits, Date.DaysInMonth(dtNewDate.Year, dtNewDate.Month)))
-
-                Else
-                    dtNewDate = New Date(dtNewDate.AddMonths(intRepeatEveryXMonth).Year, dtNewDate.AddMonths(intRepeatEveryXMonth).Month, _
-                        Math.Min(intInUnits, Date.DaysInMonth(dtNewDate.AddMonths(intRepeatEveryXMonth).Year, dtNewDate.AddMonths(intRepeatEveryXMonth).Month)))
-
+                If dtNewDate.Day >= Math.Min(intInUnits, Date.DaysInMonth(dtNewDate.Year, dtNewDate.Month)) Then
+                    dtNewDate = dtNewDate.AddMonths(intRepeatEveryXMonth)
                 End If
+                dtNewDate = New Date(dtNewDate.Year, dtNewDate.Month, Math.Min(intInUnits, Date.DaysInMonth(dtNewDate.Year, dtNewDate.Month)))
 
 
             Case "d" 'monthly - month
@@ -287,8 +283,8 @@ Partial Public Class frmMain
                 ' stored day.
                 dtNewDate = New Date(Tasks.Task(intTaskIndex).TaskDate.Year, 1, 1)
                 dtNewDate = dtNewDate.AddYears(1)
-                dtNewDate = New Date(dtNewDate.Year, CInt(Tasks.Task(intTaskIndex).RecOption(1)) + 1, _
-                    Math.Min(CInt(Tasks.Task(intTaskIndex).RecOption(0)), Date.DaysInMonth(dtNewDate.Year, CInt(Tasks.Task(intTaskIndex).RecOption(1)) + 1)))
+                dtNewDate = New Date(dtNewDate.Year, CInt(Tasks.Task(intTaskIndex).RecOption(1)) + 1, 1)
+                dtNewDate = New Date(dtNewDate.Year, dtNewDate.Month, Math.Min(CInt(Tasks.Task(intTaskIndex).RecOption(0)), Date.DaysInMonth(dtNewDate.Year, dtNewDate.Month)))
 
         End Select
 ' The weekly case jumps here once a day is found.
