@@ -357,17 +357,24 @@ Public Class frmManager
                 ' FileBasePath is joined without a separator, so it has to end with one for the
                 ' file to land inside that folder.
                 strDestinTempFile = Editor.Files(intTargetFileIndex).FileBasePath & Hex(Editor.Files(intTargetFileIndex).Cards(intCounter).TempFilePrefix).ToString & "_bodyfront.rtf"
-                ' The body files get no existence check. A missing source or an existing
-                ' destination throws out of this method, which leaves the remaining new slots
-                ' unfilled and the progress bar visible.
-                My.Computer.FileSystem.CopyFile(strSourceTempFile, strDestinTempFile)
+                ' A missing body is copied as an empty one, as a new card has. The destination
+                ' is named by the new prefix, so a file already there is overwritten.
+                If My.Computer.FileSystem.FileExists(strSourceTempFile) Then
+                    My.Computer.FileSystem.CopyFile(strSourceTempFile, strDestinTempFile, True)
+                Else
+                    IO.File.WriteAllBytes(strDestinTempFile, New Byte() {})
+                End If
 
                 .Cards(intCounter).BodyFrontRTFFile = strDestinTempFile
 
                 'BodyBack
                 strSourceTempFile = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).BodyBackRTFFile
                 strDestinTempFile = Editor.Files(intTargetFileIndex).FileBasePath & Hex(Editor.Files(intTargetFileIndex).Cards(intCounter).TempFilePrefix).ToString & "_bodyback.rtf"
-                My.Computer.FileSystem.CopyFile(strSourceTempFile, strDestinTempFile)
+                If My.Computer.FileSystem.FileExists(strSourceTempFile) Then
+                    My.Computer.FileSystem.CopyFile(strSourceTempFile, strDestinTempFile, True)
+                Else
+                    IO.File.WriteAllBytes(strDestinTempFile, New Byte() {})
+                End If
 
                 .Cards(intCounter).BodyBackRTFFile = strDestinTempFile
 
@@ -396,7 +403,7 @@ Public Class frmManager
                     ' destination path and name, so the new card can point at a file that does not
                     ' exist.
                     If My.Computer.FileSystem.FileExists(strSourceTempFile) Then
-                        My.Computer.FileSystem.CopyFile(strSourceTempFile, strDestinTempFile)
+                        My.Computer.FileSystem.CopyFile(strSourceTempFile, strDestinTempFile, True)
                     End If
 
                     .Cards(intCounter).FrontImageList(intCounter2).File = strDestinTempFile
@@ -420,7 +427,7 @@ Public Class frmManager
                     strSourceTempFile = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).BackImageList(intCounter2).File
                     strDestinTempFile = Editor.Files(intTargetFileIndex).FileBasePath & Hex(Editor.Files(intTargetFileIndex).Cards(intCounter).TempFilePrefix).ToString & "_imageback_" & intCounter2.ToString
                     If My.Computer.FileSystem.FileExists(strSourceTempFile) Then
-                        My.Computer.FileSystem.CopyFile(strSourceTempFile, strDestinTempFile)
+                        My.Computer.FileSystem.CopyFile(strSourceTempFile, strDestinTempFile, True)
                     End If
 
                     .Cards(intCounter).BackImageList(intCounter2).File = strDestinTempFile
@@ -446,7 +453,7 @@ Public Class frmManager
                     strSourceTempFile = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).FrontAudioList(intCounter2).File
                     strDestinTempFile = Editor.Files(intTargetFileIndex).FileBasePath & Hex(Editor.Files(intTargetFileIndex).Cards(intCounter).TempFilePrefix).ToString & "_audiofront_" & intCounter2.ToString
                     If My.Computer.FileSystem.FileExists(strSourceTempFile) Then
-                        My.Computer.FileSystem.CopyFile(strSourceTempFile, strDestinTempFile)
+                        My.Computer.FileSystem.CopyFile(strSourceTempFile, strDestinTempFile, True)
                     End If
 
                     .Cards(intCounter).FrontAudioList(intCounter2).File = strDestinTempFile
@@ -493,7 +500,7 @@ Public Class frmManager
                     strSourceTempFile = Editor.Files(intSourceFileIndex).Cards(Indices(intCounter - intStartArrayElement)).BackAudioList(intCounter2).File
                     strDestinTempFile = Editor.Files(intTargetFileIndex).FileBasePath & Hex(Editor.Files(intTargetFileIndex).Cards(intCounter).TempFilePrefix).ToString & "_audioback_" & intCounter2.ToString
                     If My.Computer.FileSystem.FileExists(strSourceTempFile) Then
-                        My.Computer.FileSystem.CopyFile(strSourceTempFile, strDestinTempFile)
+                        My.Computer.FileSystem.CopyFile(strSourceTempFile, strDestinTempFile, True)
                     End If
 
                     .Cards(intCounter).BackAudioList(intCounter2).File = strDestinTempFile
@@ -674,6 +681,8 @@ Public Class frmManager
         If intSelectedCards Is Nothing Then
             Exit Sub
         End If
+        ' Rows may be sorted; deleting from the highest position down keeps the lower ones valid.
+        Array.Sort(intSelectedCards)
 
         'Sanity check for deletion of all cards in file
         If intSelectedCards.Length = Editor.Files(intFileIndex).Cards.Length Then

@@ -117,6 +117,11 @@ Public Class TagsTests
             Editor.Files(0).Cards(1).Category = "Grammar"
             frm.Editor_CreateAndShowNewFile()
             Assert.Equal(1, Editor.CurFileIndex)
+            ' Card 1's front body file is missing, and the first copy's front body file is there already.
+            Dim strBody As String = Editor.Files(0).Cards(1).BodyFrontRTFFile
+            File.Delete(strBody)
+            Dim strOldCopy As String = Editor.Files(1).FileBasePath & Hex(Editor.Files(1).TempFilePrefixCount + 1) & "_bodyfront.rtf"
+            File.WriteAllText(strOldCopy, "old")
 
             Editor.CurFileIndex = 0
             OnDialog(Of frmManager)(Sub(d)
@@ -140,7 +145,34 @@ Public Class TagsTests
                 Assert.Null(.Cards(1).FrontImageList)
                 Assert.Null(.Cards(2).BackTableList)
                 Assert.True(.ChangedSinceLastSaving)
+                Assert.Equal(File.ReadAllBytes(Editor.Files(0).Cards(0).BodyFrontRTFFile), File.ReadAllBytes(strOldCopy))
+                Assert.Equal(0, New FileInfo(.Cards(2).BodyFrontRTFFile).Length)
             End With
+            File.WriteAllBytes(strBody, New Byte() {})
+
+            ' Sorted by title, the checked rows "a" and "b" are cards 2 and 0; "d" and "c" stay.
+            frm.Editor_AddNewCard(2)
+            frm.Editor_AddNewCard(3)
+            For i As Integer = 0 To 3
+                Editor.Files(0).Cards(i).Title = {"b", "d", "a", "c"}(i)
+            Next
+            Dim tmrConfirm As New Timer With {.Interval = 100}
+            AddHandler tmrConfirm.Tick, Sub()
+                                            For Each frmBox As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.GetType.Name.Contains("MessageBox")).ToArray()
+                                                frmBox.DialogResult = DialogResult.OK
+                                            Next
+                                        End Sub
+            tmrConfirm.Start()
+            OnDialog(Of frmManager)(Sub(d)
+                                        GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.lvCardsSource, {New ColumnClickEventArgs(1)})
+                                        d.lvCardsSource.Items(0).Checked = True
+                                        d.lvCardsSource.Items(1).Checked = True
+                                        d.tsbtnDelete.PerformClick()
+                                        d.cmdOK.PerformClick()
+                                    End Sub)
+            GarroNia.My.MyProject.Forms.frmManager.ShowDialog(frm)
+            tmrConfirm.Dispose()
+            Assert.Equal({"d", "c"}, Editor.Files(0).Cards.Select(Function(c) c.Title))
         Finally
             BackToWelcome(frm)
         End Try
