@@ -220,13 +220,12 @@ Public Class frmExportToHTML
                     End Select
 
                     ' The name comes from card, side and slot, and ".jpg" is used whatever the
-                    ' source format. CopyFile does not overwrite, so an existing file raises the
-                    ' message box.
+                    ' source format. CopyFile overwrites the file of an earlier export.
                     dstImage = My.Computer.FileSystem.CombinePath(imgDir, "image_" & c.ToString & "_" & j.ToString & "_" & k.ToString & ".jpg")
                     ' The link is written even when the source file is missing or the copy failed.
                     If My.Computer.FileSystem.FileExists(srcImage) Then
                         Try
-                            My.Computer.FileSystem.CopyFile(srcImage, dstImage)
+                            My.Computer.FileSystem.CopyFile(srcImage, dstImage, True)
                         Catch ex As Exception
                             MsgBox("Cannot copy image: " & srcImage, MsgBoxStyle.Critical)
                         End Try
@@ -265,7 +264,7 @@ Public Class frmExportToHTML
 
                     If My.Computer.FileSystem.FileExists(srcAudio) Then
                         Try
-                            My.Computer.FileSystem.CopyFile(srcAudio, dstAudio)
+                            My.Computer.FileSystem.CopyFile(srcAudio, dstAudio, True)
                         Catch ex As Exception
                             MsgBox("Cannot copy audio file: " & srcAudio, MsgBoxStyle.Critical)
                         End Try

@@ -127,11 +127,20 @@ Public Class ExportTests
         frm.Editor_AddPicture(1, 0, NewPicture())
         Dim strOut As String = Path.Combine(TestApp.UserDir, "html")
         Directory.CreateDirectory(strOut)
-        OnForm(Function(f) TypeOf f Is frmExportToHTML, Sub(f As frmExportToHTML)
-                                                            f.txtOutputPath.Text = strOut
-                                                            f.btnOK.PerformClick()
-                                                        End Sub)
-        frm.mnuExportToHTML.PerformClick()
+        Dim strAudio As String = Path.Combine(TestApp.UserDir, "clip.wav")
+        Editor.Files(Editor.CurFileIndex).Cards(1).FrontAudioList = {New AudioListStruct With {.File = strAudio, .Name = "clip", .Comment = ""}}
+        ' Exported twice into the same folder: the second export's picture and clip replace the first's.
+        For Each strClip As String In {"old clip", "new clip"}
+            File.WriteAllText(strAudio, strClip)
+            If strClip = "new clip" Then File.WriteAllText(Editor.Files(Editor.CurFileIndex).Cards(1).FrontImageList(0).File, "new picture")
+            OnForm(Function(f) TypeOf f Is frmExportToHTML, Sub(f As frmExportToHTML)
+                                                                f.txtOutputPath.Text = strOut
+                                                                f.btnOK.PerformClick()
+                                                            End Sub)
+            frm.mnuExportToHTML.PerformClick()
+        Next
+        Assert.Equal("new clip", File.ReadAllText(Path.Combine(strOut, "audio", "audio_1_0_0.wav")))
+        Assert.Equal("new picture", File.ReadAllText(Path.Combine(strOut, "images", "image_1_0_0.jpg")))
 
         Dim strHtml As String = File.ReadAllText(Path.Combine(strOut, "index.htm"))
         For Each strText As String In {"Alpha", "Alpha front", "Alpha back", "Beta", "Beta front", "Beta back"}
