@@ -7,7 +7,7 @@ Imports GarroNia
 Public Class CardsTests
 
     ''' <summary>Answers each message box with rspAnswer while the test runs; counts them.</summary>
-    Private Function AnswerMessages(ByVal rspAnswer As DialogResult, ByVal intCount() As Integer) As Timer
+    Friend Shared Function AnswerMessages(ByVal rspAnswer As DialogResult, ByVal intCount() As Integer) As Timer
         Dim tmrAnswer As New Timer With {.Interval = 200}
         AddHandler tmrAnswer.Tick, Sub()
                                        For Each frmOpen As Form In Application.OpenForms.Cast(Of Form).ToArray()

@@ -156,13 +156,7 @@ Public Class TagsTests
             For i As Integer = 0 To 3
                 Editor.Files(0).Cards(i).Title = {"b", "d", "a", "c"}(i)
             Next
-            Dim tmrConfirm As New Timer With {.Interval = 100}
-            AddHandler tmrConfirm.Tick, Sub()
-                                            For Each frmBox As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.GetType.Name.Contains("MessageBox")).ToArray()
-                                                frmBox.DialogResult = DialogResult.OK
-                                            Next
-                                        End Sub
-            tmrConfirm.Start()
+            Dim tmrConfirm As Timer = CardsTests.AnswerMessages(DialogResult.OK, New Integer(0) {})
             OnDialog(Of frmManager)(Sub(d)
                                         GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.lvCardsSource, {New ColumnClickEventArgs(1)})
                                         d.lvCardsSource.Items(0).Checked = True
